@@ -211,6 +211,7 @@ Module Module1
                                                        FileAccess.Write)
             Dim objWriter As New System.IO.StreamWriter(fluxoArquivo)
             strNumeroInstalacaoAuthor = strNumeroInstalacaoFuthor
+            If String.IsNullOrEmpty(strNumeroSerial) Then strNumeroSerial = strSerialStandard
 
             Dim i As Integer
             Dim strTemp As String
@@ -268,6 +269,8 @@ Module Module1
     End Function
 
     Public Sub Main()
+        Application.EnableVisualStyles()
+        Application.Run(frmMain)
     End Sub
 
     Public Function InsereDigito(ByVal Digito As Char, ByVal strValor As String) As String

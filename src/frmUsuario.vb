@@ -1,6 +1,5 @@
 Option Compare Text
 Imports System.Data
-Imports System.Text.Encoding
 Imports System.IO
 
 

@@ -1,0 +1,9 @@
+Option Compare Text
+
+Public Class frmShare
+
+    Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
+        Me.Close()
+    End Sub
+
+End Class
