@@ -16,6 +16,13 @@ Partial Public Class frmMain
                 strInfEmpresa = .Item("info").ToString()
                 strServidor = .Item("servidor").ToString()
             End With
+            If strServidor <> "" Then
+                MenuItem17.Visible = True
+                mnuNetAcesso.Enabled = True
+                mnuNetMovimento.Enabled = True
+                mnuNetCliente.Enabled = True
+                mnuMyCliente.Visible = True
+            End If
         Catch ex As Exception
             MsgBox("FALHA ao ler o arquivo de configuração." & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ERRO em fiadoConfig.xml")
         End Try

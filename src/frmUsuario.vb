@@ -462,7 +462,7 @@ Public Class frmUsuario
 
     Private Sub btnListar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnListar.Click
         'verifica se o cliente foi selecionado
-        If cmbUsuario.SelectedIndex <= 0 Then Exit Sub
+        If cmbUsuario.SelectedIndex < 0 Then Exit Sub
         'limpa os movimentos de uma possível listagem anterior
         If dSetNet.Tables.Count > 0 Then
             For nd As Integer = 0 To dSetNet.Tables.Count - 1
