@@ -22,11 +22,16 @@ Partial Public Class frmMain
     ''' writes as "site,codigo,senha,login" in hex.
     ''' </summary>
     Private Sub mnuNetMovimento_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNetMovimento.Click, mnuNetCliente.Click
-        Dim umCliente As Boolean = (sender Is mnuNetCliente)
-        If umCliente And intCodCliente = 0 Then
+        If sender Is mnuNetCliente And intCodCliente = 0 Then
             MsgBox("Selecione um cliente para fazer o Upload.", MsgBoxStyle.Information, "Cliente não selecionado...")
             Exit Sub
         End If
+        UploadMovimento(If(sender Is mnuNetCliente, intCodCliente, 0))
+    End Sub
+
+    ' Uploads the client codCliente, or every client when it is 0 (frmUsuario's Upload too).
+    Public Sub UploadMovimento(ByVal codCliente As Long)
+        Dim umCliente As Boolean = (codCliente <> 0)
         If Not VerConexao() Then Exit Sub
 
         Dim arqDll As String = Application.StartupPath & "\access.dll"
@@ -62,8 +67,8 @@ Partial Public Class frmMain
         Dim comMov As New OleDbCommand(strMov & " ORDER BY CodCliente, DiaMovimento, IdMovimento", myConexao)
         Dim comPrev As New OleDbCommand(strPrev & " ORDER BY CodCliente, diaPagamento", myConexao)
         If umCliente Then
-            comMov.Parameters.Add("parCodCliente", OleDbType.Numeric).Value = intCodCliente
-            comPrev.Parameters.Add("parCodCliente", OleDbType.Numeric).Value = intCodCliente
+            comMov.Parameters.Add("parCodCliente", OleDbType.Numeric).Value = codCliente
+            comPrev.Parameters.Add("parCodCliente", OleDbType.Numeric).Value = codCliente
         End If
         Dim dSetUpload As New DataSet("conta")
         Try

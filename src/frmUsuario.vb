@@ -460,6 +460,11 @@ Public Class frmUsuario
     End Sub
 
 
+    Private Sub btnUpload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUpload.Click
+        If cmbUsuario.SelectedIndex < 0 Then Exit Sub
+        frmMain.UploadMovimento(intCodUsuario)
+    End Sub
+
     Private Sub btnListar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnListar.Click
         'verifica se o cliente foi selecionado
         If cmbUsuario.SelectedIndex < 0 Then Exit Sub

@@ -138,6 +138,9 @@ Public Class InternetTests
             Assert.Equal({"Leite"}, Listar(u, 0))
             Assert.Equal(0, u.dGridPagNet.Rows.Count)
             Assert.Equal({"Feijão", "Pago"}, Listar(u, 1))
+            ' frmUsuario's own Upload sends the client chosen there.
+            u.btnUpload.PerformClick()
+            Assert.Equal({"Feijão", "Pago", "Café"}, Listar(u, 1))
         Finally
             Fechar()
         End Try
