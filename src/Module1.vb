@@ -379,7 +379,8 @@ Module Module1
         mskTexto.TextMaskFormat = MaskFormat.IncludePromptAndLiterals
         Dim dataOk As Date
 
-        If mskTexto.ValidateText() Is Nothing Then
+        ' Mono does not implement MaskedTextBox.ValidateText; IsDate reads the text as it would.
+        If Not IsDate(mskTexto.Text) Then
             MsgBox("Data não está no formato válido.", MsgBoxStyle.Critical Or _
                 MsgBoxStyle.OkOnly, "Data incorreta...")
             Return False

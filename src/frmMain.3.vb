@@ -457,8 +457,8 @@ Partial Public Class frmMain
         controle.SelectionStart = controle.Text.Length + 1
     End Sub
     Private Sub txtDinheiro_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
-   txtDinheiro.GotFocus, txtDinheiroP.GotFocus, txtValorUnitario.GotFocus
-        ' The calendar panel is hidden whenever a money field gets focus.
+   txtDinheiro.GotFocus, txtDinheiroP.GotFocus, txtValorUnitario.GotFocus, txtHistorico.GotFocus
+        ' The calendar panel is hidden whenever a money field or the history gets focus.
         pnlCalendario.Visible = False
     End Sub
     Private Sub txtDinheiro_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles _

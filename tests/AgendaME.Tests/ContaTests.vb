@@ -1,0 +1,229 @@
+' The current account panel: movements, items, forecast payments.
+Imports System.Reflection
+
+Public Class ContaTests
+
+    ''' <summary>Raises a protected On* event method of a control, as the user's mouse or key would.</summary>
+    Private Shared Sub Evento(ByVal c As Control, ByVal metodo As String, ByVal args As EventArgs)
+        GetType(Control).GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {args})
+    End Sub
+
+    ''' <summary>Adds a client with its credit limit to the database and to cmbNome.</summary>
+    Private Shared Function NovoCliente(ByVal f As frmMain, ByVal nome As String, Optional ByVal limite As Double = 0) As Double
+        Sql("INSERT INTO Cliente (NomeCliente, DiaCadastro) VALUES (parNome, parDia)", nome, Today)
+        Dim cod As Double = CDbl(Sql("SELECT MAX(CodCliente) FROM Cliente"))
+        Sql("INSERT INTO Cliente2 (codcliente, limite, juros) VALUES (parCod, parLimite, 0)", cod, limite)
+        f.RecarregarClientes()
+        Return cod
+    End Function
+
+    ''' <summary>Chooses a client in cmbNome with the mouse.</summary>
+    Private Shared Sub EscolherCliente(ByVal f As frmMain, ByVal nome As String)
+        Evento(f.cmbNome, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+        f.cmbNome.SelectedIndex = f.cmbNome.Items.IndexOf(nome)
+    End Sub
+
+    ''' <summary>A key typed in a control: KeyDown, then KeyPress; True when KeyPress swallowed it.</summary>
+    Private Shared Function Tecla(ByVal c As Control, ByVal codigo As Keys, ByVal car As Char) As Boolean
+        Evento(c, "OnKeyDown", New KeyEventArgs(codigo))
+        Dim args As New KeyPressEventArgs(car)
+        Evento(c, "OnKeyPress", args)
+        Return args.Handled
+    End Function
+
+    <Fact>
+    Public Sub VendaEPagamentoMudamSaldoELimiteDisponivel()
+        Dim f As frmMain = AbrirPrograma()
+        Mensagens.Clear()
+        Try
+            Dim cod As Double = NovoCliente(f, "Ana", 500)
+            EscolherCliente(f, "Ana")
+            f.mnuConta.PerformClick()
+            f.txtHistorico.Text = "Camisa"
+            f.txtDinheiro.Text = "120,50"
+            f.btnSalvarM.PerformClick()
+            Assert.Equal("120,50", f.txtSaldo.Text)
+            Assert.Equal("379,50", f.lblDisponivel.Text)
+            ' A new movement starts after saving.
+            Assert.Equal("0,00", f.txtDinheiro.Text)
+            Assert.True(f.chkCompra.Checked)
+
+            f.chkPagamento.Checked = True
+            f.cmbTipo.Text = "CHEQ"
+            f.txtHistorico.Text = "Pagamento"
+            f.txtDinheiro.Text = "1.100,00"
+            f.btnSalvarM.PerformClick()
+            Assert.Equal("-979,50", f.txtSaldo.Text)
+            Assert.Equal("1.479,50", f.lblDisponivel.Text)
+            Dim t As DataTable = Tabela("SELECT Compra, Pagamento, TipoPagamento, DiaMovimento FROM NewMovimento WHERE CodCliente=" & cod & " ORDER BY IdMovimento")
+            Assert.Equal(2, t.Rows.Count)
+            Assert.Equal(0.0, CDbl(t.Rows(1)("Compra")))
+            Assert.Equal(1100.0, CDbl(t.Rows(1)("Pagamento")))
+            Assert.Equal("CHEQ", t.Rows(1)("TipoPagamento"))
+            Assert.True(IsDBNull(t.Rows(0)("TipoPagamento")))
+            Assert.Equal(Today, CDate(t.Rows(0)("DiaMovimento")))
+            Assert.Empty(Mensagens)
+        Finally
+            FecharPrograma()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MovimentoEscolhidoNoGridEAlteradoEExcluido()
+        Dim f As frmMain = AbrirPrograma()
+        Mensagens.Clear()
+        Try
+            Dim cod As Double = NovoCliente(f, "Bia")
+            Sql("INSERT INTO NewMovimento (CodCliente, DiaMovimento, Historico, Compra, Pagamento) VALUES (parCod, parDia, 'Arroz', 10, 0)", cod, New Date(2024, 3, 5))
+            Sql("INSERT INTO NewMovimento (CodCliente, DiaMovimento, Historico, Compra, Pagamento, TipoPagamento) VALUES (parCod, parDia, 'Pago', 0, 4, 'DINH')", cod, New Date(2024, 3, 6))
+            EscolherCliente(f, "Bia")
+            ' Choosing the client scrolls the grid from code: the editor stays a new movement.
+            Assert.True(novoMovimento)
+            Assert.Equal("0,00", f.txtDinheiro.Text)
+
+            f.dGridViewMovimento.CurrentCell = f.dGridViewMovimento.Rows(1).Cells(2)
+            Assert.False(novoMovimento)
+            Assert.Equal("06/03/2024", f.txtDia.Text)
+            Assert.Equal("Pago", f.txtHistorico.Text)
+            Assert.Equal("4,00", f.txtDinheiro.Text)
+            Assert.True(f.chkPagamento.Checked)
+            Assert.Equal("DINH", f.cmbTipo.Text)
+
+            f.dGridViewMovimento.CurrentCell = f.dGridViewMovimento.Rows(0).Cells(2)
+            Assert.True(f.chkCompra.Checked)
+            f.txtDinheiro.Text = "15,00"
+            f.txtDia.Text = "07/03/2024"
+            f.btnSalvarM.PerformClick()
+            Assert.Equal(2, CInt(Sql("SELECT COUNT(*) FROM NewMovimento")))
+            Assert.Equal(15.0, CDbl(Sql("SELECT Compra FROM NewMovimento WHERE Historico='Arroz'")))
+            Assert.Equal(New Date(2024, 3, 7), CDate(Sql("SELECT DiaMovimento FROM NewMovimento WHERE Historico='Arroz'")))
+            Assert.Equal("11,00", f.txtSaldo.Text)
+
+            ' Rows are ordered by date: Pago (06/03) first, Arroz (07/03) second.
+            f.dGridViewMovimento.CurrentCell = f.dGridViewMovimento.Rows(1).Cells(2)
+            Resposta = DialogResult.OK
+            f.btnExcluirM.PerformClick()
+            Assert.Equal(0, CInt(Sql("SELECT COUNT(*) FROM NewMovimento WHERE Historico='Arroz'")))
+            Assert.Equal(1, CInt(Sql("SELECT COUNT(*) FROM NewMovimento")))
+        Finally
+            FecharPrograma()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SemClienteValorZeroOuDataFuturaSaoRecusados()
+        Dim f As frmMain = AbrirPrograma()
+        Mensagens.Clear()
+        Try
+            NovoCliente(f, "Caio")
+            EscolherCliente(f, "Caio")
+            f.txtHistorico.Text = "Camisa"
+            f.btnSalvarM.PerformClick()
+            f.txtDinheiro.Text = "10,00"
+            f.txtDia.Text = Format(Today.AddDays(1), "dd/MM/yyyy")
+            f.btnSalvarM.PerformClick()
+            f.txtDia.Text = "31/02/2024"
+            f.btnSalvarM.PerformClick()
+            f.txtDia.Text = Format(Today, "dd/MM/yyyy")
+            f.txtHistorico.Text = " "
+            f.btnSalvarM.PerformClick()
+            ' A new register (btnNovoC) leaves no client chosen.
+            f.txtHistorico.Text = "Camisa"
+            f.btnNovoC.PerformClick()
+            f.btnSalvarM.PerformClick()
+            Assert.Equal({"Valor deve ser maior que zero.", "Data  maior que hoje.", "Data não está no formato válido.",
+                          "Obrigatório o Histórico!", "Selecione um cliente."}, Mensagens)
+            Assert.Equal(0, CInt(Sql("SELECT COUNT(*) FROM NewMovimento")))
+        Finally
+            FecharPrograma()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ItemEscolhidoDaValorUnitarioEQuantidadeDaOTotal()
+        Dim f As frmMain = AbrirPrograma()
+        Mensagens.Clear()
+        Try
+            Sql("INSERT INTO item (NomeItem, ValorItem) VALUES (parNome, parValor)", "Feijão", 1250.5)
+            Sql("INSERT INTO item (NomeItem, ValorItem) VALUES (parNome, parValor)", "Arroz", 12.5)
+            f.PreencherComboItem()
+            f.txtHistorico.SelectedIndex = 1
+            Assert.Equal("1.250,50", f.txtValorUnitario.Text)
+            Assert.Equal("1.250,50", f.txtDinheiro.Text)
+
+            f.txtHistorico.SelectedIndex = 0
+            f.txtQuantidade.Text = "3"
+            Evento(f.picTotal, "OnClick", EventArgs.Empty)
+            Assert.Equal("37,50", f.txtDinheiro.Text)
+
+            ' Quantity takes whole numbers only; Enter gives the total.
+            Assert.True(Tecla(f.txtQuantidade, Keys.OemPeriod, "."c))
+            Assert.True(Tecla(f.txtQuantidade, Keys.D1 Or Keys.Shift, "!"c))
+            Assert.False(Tecla(f.txtQuantidade, Keys.D5, "5"c))
+            f.txtQuantidade.Text = "4"
+            Tecla(f.txtQuantidade, Keys.Enter, ChrW(13))
+            Assert.Equal("50,00", f.txtDinheiro.Text)
+        Finally
+            FecharPrograma()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PrevisaoSalvaEfetivadaOuExcluida()
+        Dim f As frmMain = AbrirPrograma()
+        Mensagens.Clear()
+        Try
+            Dim cod As Double = NovoCliente(f, "Davi", 100)
+            EscolherCliente(f, "Davi")
+            Dim futuro As Date = Today.AddDays(10)
+            ' The calendar beside the date field fills it.
+            Evento(f.picP, "OnClick", EventArgs.Empty)
+            Assert.True(f.pnlCalendario.Visible)
+            f.calendario.SetDate(futuro)
+            Evento(f.picFecharCalendario, "OnClick", EventArgs.Empty)
+            Assert.False(f.pnlCalendario.Visible)
+            For Each h As String In {"Promessa", "Outra"}
+                If h = "Outra" Then f.txtDiaP.Text = Format(futuro, "dd/MM/yyyy")
+                f.txtDinheiroP.Text = "80,00"
+                f.txtHistoricoP.Text = h
+                f.btnSalvarP.PerformClick()
+            Next
+            f.txtDinheiroP.Text = "0,00"
+            f.txtHistoricoP.Text = "Zero"
+            f.btnSalvarP.PerformClick()
+            f.txtDiaP.Text = Format(futuro, "dd/MM/yyyy")
+            f.btnSalvarP.PerformClick()
+            Assert.Equal({"Data não está no formato válido.", "Valor deve ser maior que zero."}, Mensagens)
+            Assert.Equal(2, CInt(Sql("SELECT COUNT(*) FROM previsao WHERE CodCliente=" & cod)))
+            Assert.Equal(futuro, CDate(Sql("SELECT diaPagamento FROM previsao WHERE historicoPagamento='Promessa'")))
+            Assert.Equal(2, f.dGridPagamento.Rows.Count)
+
+            ' Both are dated alike, so the grid keeps insertion order.
+            f.dGridPagamento.CurrentCell = f.dGridPagamento.Rows(0).Cells(2)
+            Assert.Equal("Promessa", f.txtHistoricoP.Text)
+            Assert.True(f.btnEfetivar.Enabled)
+            f.btnEfetivar.PerformClick()
+            Assert.Equal(0, CInt(Sql("SELECT COUNT(*) FROM previsao WHERE historicoPagamento='Promessa'")))
+            Dim t As DataTable = Tabela("SELECT DiaMovimento, Compra, Pagamento FROM NewMovimento WHERE Historico='Promessa'")
+            Assert.Equal(1, t.Rows.Count)
+            Assert.Equal(Today, CDate(t.Rows(0)("DiaMovimento")))
+            Assert.Equal(80.0, CDbl(t.Rows(0)("Pagamento")))
+            Assert.Equal("-80,00", f.txtSaldo.Text)
+            Assert.Equal("180,00", f.lblDisponivel.Text)
+            Assert.Equal(1, f.dGridPagamento.Rows.Count)
+            Assert.False(f.btnEfetivar.Enabled)
+
+            f.dGridPagamento.CurrentCell = f.dGridPagamento.Rows(0).Cells(2)
+            Resposta = DialogResult.Cancel
+            f.btnExcluirP.PerformClick()
+            Assert.Equal(1, CInt(Sql("SELECT COUNT(*) FROM previsao")))
+            Resposta = DialogResult.OK
+            f.btnExcluirP.PerformClick()
+            Assert.Equal(0, CInt(Sql("SELECT COUNT(*) FROM previsao")))
+            Assert.Equal(0, f.dGridPagamento.Rows.Count)
+        Finally
+            FecharPrograma()
+        End Try
+    End Sub
+
+End Class
