@@ -388,8 +388,9 @@ Namespace Global.System.Data.OleDb
             Return t.Rows.Count
         End Function
 
-        ' Runs the query into a new table. Text columns of an expression (no declared type) whose
-        ' values are all stored dates become Date columns, as Access returns them.
+        ' Runs the query into a new table. Text columns of an expression (no declared type; Object
+        ' when the first row is Null) whose values are all stored dates become Date columns, as
+        ' Access returns them.
         Private Function Query() As DataTable
             Dim conn As OleDbConnection = SelectCommand.Connection
             Dim opened As Boolean = conn IsNot Nothing AndAlso conn.State = ConnectionState.Closed
@@ -406,12 +407,12 @@ Namespace Global.System.Data.OleDb
                     End Try
                 End Using
                 For i As Integer = 0 To t.Columns.Count - 1
-                    If t.Columns(i).DataType IsNot GetType(String) OrElse t.Rows.Count = 0 Then Continue For
+                    If (t.Columns(i).DataType IsNot GetType(String) AndAlso t.Columns(i).DataType IsNot GetType(Object)) OrElse t.Rows.Count = 0 Then Continue For
                     Dim dates As Integer = 0
                     Dim d As DateTime
                     For Each r As DataRow In t.Rows
                         If IsDBNull(r(i)) Then Continue For
-                        If CStr(r(i)).Length <> AccessSql.DateFormat.Length OrElse Not AccessSql.IsStoredDate(CStr(r(i)), d) Then
+                        If Not TypeOf r(i) Is String OrElse CStr(r(i)).Length <> AccessSql.DateFormat.Length OrElse Not AccessSql.IsStoredDate(CStr(r(i)), d) Then
                             dates = -1
                             Exit For
                         End If
