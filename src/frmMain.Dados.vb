@@ -115,8 +115,8 @@ Partial Public Class frmMain
             End If
             txtComentario.Text = .Item("Comentario").ToString()
             txtInternet.Text = .Item("Internet").ToString()
-            txtLimite.Text = Format(Val(.Item("limite").ToString()), "###,###,##0.00")
-            txtJuros.Text = Format(Val(.Item("juros").ToString()), "##0.00")
+            txtLimite.Text = Format(If(IsDBNull(.Item("limite")), 0, .Item("limite")), "###,###,##0.00")
+            txtJuros.Text = Format(If(IsDBNull(.Item("juros")), 0, .Item("juros")), "##0.00")
             If IsDBNull(.Item("cnpj")) Then
                 rdCPF.Checked = True
                 txtCpf.Text = If(IsDBNull(.Item("cpf")), "", Format(.Item("cpf"), "00000000000"))
@@ -241,8 +241,10 @@ Partial Public Class frmMain
     Public Sub LimiteDisponivel()
         Dim limite, juros As Double
         If dSetCadastro.Tables.Count > 0 AndAlso dSetCadastro.Tables(0).Rows.Count > 0 Then
-            limite = Val(dSetCadastro.Tables(0).Rows(0).Item("limite").ToString())
-            juros = Val(dSetCadastro.Tables(0).Rows(0).Item("juros").ToString())
+            With dSetCadastro.Tables(0).Rows(0)
+                If Not IsDBNull(.Item("limite")) Then limite = CDbl(.Item("limite"))
+                If Not IsDBNull(.Item("juros")) Then juros = CDbl(.Item("juros"))
+            End With
         End If
         lblLimite.Text = Format(limite, "###,###,##0.00")
         lblDisponivel.Text = Format(limite - dblSaldo, "###,###,##0.00")

@@ -182,9 +182,9 @@ Public Class frmPesquisar
         Else
             ' Slashes are put back so ValidateText and DateValue see a full dd/MM/yyyy date.
             txtDiaPesquisar.TextMaskFormat = MaskFormat.IncludePromptAndLiterals
-            ' ValidateText returns Nothing when the text is not a valid Date, such as an
-            ' impossible day.
-            If (txtDiaPesquisar.ValidateText() Is Nothing) Then
+            ' Mono does not implement MaskedTextBox.ValidateText; IsDate reads the text as it would,
+            ' and is False for an impossible day.
+            If Not IsDate(txtDiaPesquisar.Text) Then
                 MsgBox("Data incorreta.", MsgBoxStyle.Critical, "Data incorreta...")
                 txtDiaPesquisar.SelectAll()
                 txtDiaPesquisar.Focus()

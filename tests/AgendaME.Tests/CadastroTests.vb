@@ -29,7 +29,7 @@ Public Class CadastroTests
             Dim cod As Double = CDbl(Sql("SELECT CodCliente FROM Cliente WHERE NomeCliente=parNome", nome))
             Sql("INSERT INTO Cliente2 (codcliente, limite, juros) VALUES (parCod, 500, 0)", cod)
             Sql("INSERT INTO anotar (codcliente, anotacao) VALUES (parCod, 'nota')", cod)
-            Sql("INSERT INTO previsao (CodCliente, valorPagamento) VALUES (parCod, 10)", cod)
+            Sql("INSERT INTO previsao (CodCliente, diaPagamento, valorPagamento, historicoPagamento) VALUES (parCod, parDia, 10, 'p')", cod, Today)
             For Each valor As Double In {100.0, 30.0}
                 Sql("INSERT INTO NewMovimento (CodCliente, DiaMovimento, Historico, Compra, Pagamento) VALUES (parCod, parDia, 'x', parC, 0)", cod, Today, valor)
             Next

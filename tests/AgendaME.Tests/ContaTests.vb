@@ -36,14 +36,15 @@ Public Class ContaTests
         Dim f As frmMain = AbrirPrograma()
         Mensagens.Clear()
         Try
-            Dim cod As Double = NovoCliente(f, "Ana", 500)
+            Dim cod As Double = NovoCliente(f, "Ana", 500.5)
             EscolherCliente(f, "Ana")
             f.mnuConta.PerformClick()
             f.txtHistorico.Text = "Camisa"
             f.txtDinheiro.Text = "120,50"
             f.btnSalvarM.PerformClick()
             Assert.Equal("120,50", f.txtSaldo.Text)
-            Assert.Equal("379,50", f.lblDisponivel.Text)
+            Assert.Equal("500,50", f.lblLimite.Text)
+            Assert.Equal("380,00", f.lblDisponivel.Text)
             ' A new movement starts after saving.
             Assert.Equal("0,00", f.txtDinheiro.Text)
             Assert.True(f.chkCompra.Checked)
@@ -54,7 +55,7 @@ Public Class ContaTests
             f.txtDinheiro.Text = "1.100,00"
             f.btnSalvarM.PerformClick()
             Assert.Equal("-979,50", f.txtSaldo.Text)
-            Assert.Equal("1.479,50", f.lblDisponivel.Text)
+            Assert.Equal("1.480,00", f.lblDisponivel.Text)
             Dim t As DataTable = Tabela("SELECT Compra, Pagamento, TipoPagamento, DiaMovimento FROM NewMovimento WHERE CodCliente=" & cod & " ORDER BY IdMovimento")
             Assert.Equal(2, t.Rows.Count)
             Assert.Equal(0.0, CDbl(t.Rows(1)("Compra")))
