@@ -182,4 +182,33 @@ Public Class MenusTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub PesquisarAchaMovimentosPorDiaEPorValor()
+        Dim f As frmMain = AbrirPrograma()
+        Try
+            Mensagens.Clear()
+            Sql("INSERT INTO Cliente (NomeCliente) VALUES ('Ana')")
+            Sql("INSERT INTO NewMovimento (CodCliente, DiaMovimento, Historico, Compra, Pagamento) VALUES (1, parDia, 'Arroz', 7, 0)", New Date(2024, 3, 5))
+            Sql("INSERT INTO NewMovimento (CodCliente, DiaMovimento, Historico, Compra, Pagamento) VALUES (1, parDia, 'Pago', 0, 7)", New Date(2024, 3, 6))
+            Dim porDia, porValor As Integer
+            AoAbrirDialogo = Function(d)
+                                 Dim p As frmPesquisar = CType(d, frmPesquisar)
+                                 p.txtDiaPesquisar.Text = "05/03/2024"
+                                 p.btnPesquisarDia.PerformClick()
+                                 porDia = CType(p.dGridPesquisar.DataSource, DataTable).Rows.Count
+                                 p.txtDinheiroPesquisar.Text = "7,00"
+                                 p.btnPesquisarValor.PerformClick()
+                                 porValor = CType(p.dGridPesquisar.DataSource, DataTable).Rows.Count
+                                 p.Close()
+                                 Return True
+                             End Function
+            f.tstPesquisar.PerformClick()
+            Assert.Equal(1, porDia)
+            Assert.Equal(2, porValor)
+            Assert.Empty(Mensagens)
+        Finally
+            FecharPrograma()
+        End Try
+    End Sub
+
 End Class

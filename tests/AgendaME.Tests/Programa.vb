@@ -68,7 +68,8 @@ Public Module Programa
 
     Private Sub relogio_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles relogio.Tick
         Dim principal As frmMain = Nothing
-        For Each f As Form In New List(Of Form)(Application.OpenForms.Cast(Of Form)())
+        ' The newest form first: a message box over a dialog is answered before the dialog.
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
             If Not f.Visible Then Continue For
             If f.GetType().Name = "MessageBoxForm" Then
                 Mensagens.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
