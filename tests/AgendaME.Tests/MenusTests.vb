@@ -211,4 +211,37 @@ Public Class MenusTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub SenhaGravadaEPedidaNoProximoInicio()
+        Dim f As frmMain = AbrirPrograma()
+        Try
+            AoAbrirDialogo = Function(d)
+                                 Dim m As frmSenhaMaster = CType(d, frmSenhaMaster)
+                                 m.txtSenha.Text = "segredo1"
+                                 m.btnOk.PerformClick()
+                                 Return True
+                             End Function
+            f.mnuSenha.PerformClick()
+            Assert.Equal("Nova Senha gravada com sucesso!!", Mensagens.Last())
+        Finally
+            FecharPrograma()
+        End Try
+        For Each digitada As String In {"errada1", "segredo1"}
+            f = AbrirPrograma(False, Function(d)
+                                         Dim c As frmSenhaCheck = TryCast(d, frmSenhaCheck)
+                                         If c Is Nothing Then Return False
+                                         c.txtSenha.Text = digitada
+                                         c.btnOk.PerformClick()
+                                         If c.Visible Then c.btnCancelar.PerformClick()
+                                         Return True
+                                     End Function)
+            Try
+                Assert.Equal(digitada = "segredo1", f.tstCadastro.Enabled)
+                Assert.Equal(digitada = "errada1", Mensagens.Contains("Senha não é válida."))
+            Finally
+                FecharPrograma()
+            End Try
+        Next
+    End Sub
+
 End Class

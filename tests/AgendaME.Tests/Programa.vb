@@ -13,6 +13,7 @@ Public Module Programa
     ''' <summary>Optional: handles a dialog other than a message box; True when it handled it.</summary>
     Public AoAbrirDialogo As Func(Of Form, Boolean)
     Private WithEvents relogio As Timer
+    Private vistos As New HashSet(Of Form)
     Private aoMostrar As Action(Of frmMain)
 
     Public ReadOnly Property Pasta As String
@@ -37,6 +38,7 @@ Public Module Programa
         Mensagens.Clear()
         Resposta = DialogResult.OK
         AoAbrirDialogo = Nothing
+        vistos.Clear()
         dSetNewMovimento = New DataSet : dSetCadastro = New DataSet : dSetPagamento = New DataSet
         dSetItem = New DataSet : dSetRelatorio = New DataSet : dSetConfig = New DataSet
         intCodCliente = 0
@@ -53,9 +55,10 @@ Public Module Programa
     End Sub
 
     ''' <summary>Shows the program's main window (its Load runs, as under Sub Main) and returns it.</summary>
-    Public Function AbrirPrograma(Optional ByVal pastaNova As Boolean = True) As frmMain
+    Public Function AbrirPrograma(Optional ByVal pastaNova As Boolean = True, Optional ByVal aoAbrir As Func(Of Form, Boolean) = Nothing) As frmMain
         If pastaNova Then PrepararPasta()
         Reiniciar()
+        AoAbrirDialogo = aoAbrir
         Dim principal As frmMain = agenda.My.MyProject.Forms.frmMain
         principal.Show()
         Return principal
@@ -76,9 +79,20 @@ Public Module Programa
                 f.DialogResult = Resposta
                 Return
             ElseIf f.Modal Then
-                If AoAbrirDialogo Is Nothing OrElse Not AoAbrirDialogo(f) Then
-                    Mensagens.Add(f.Name)
-                    f.Close()
+                ' Handled once, in a timer of its own: Mono's timer does not tick inside its own
+                ' Tick, so a message box that the handler opens is answered by this one.
+                If vistos.Add(f) Then
+                    Dim dialogo As Form = f
+                    AddHandler dialogo.VisibleChanged, Sub() If Not dialogo.Visible Then vistos.Remove(dialogo)
+                    Dim umaVez As New Timer With {.Interval = 1}
+                    AddHandler umaVez.Tick, Sub()
+                                                umaVez.Stop()
+                                                If AoAbrirDialogo Is Nothing OrElse Not AoAbrirDialogo(dialogo) Then
+                                                    Mensagens.Add(dialogo.Name)
+                                                    dialogo.Close()
+                                                End If
+                                            End Sub
+                    umaVez.Start()
                 End If
                 Return
             ElseIf TypeOf f Is frmMain Then
