@@ -33,6 +33,8 @@ Public Class MenusTests
     End Function
 
     Private Shared Function PastaTemporaria() As String
+        ' Mono's file dialogs open on the Desktop folder and stop with a message when it is missing.
+        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
         Dim p As String = Path.Combine(Path.GetTempPath(), "agendame_menus")
         If Directory.Exists(p) Then Directory.Delete(p, True)
         Directory.CreateDirectory(p)

@@ -12,8 +12,7 @@ Public Module Programa
     Public Resposta As DialogResult = DialogResult.OK
     ''' <summary>Optional: handles a dialog other than a message box; True when it handled it.</summary>
     Public AoAbrirDialogo As Func(Of Form, Boolean)
-    Private WithEvents relogio As Timer
-    Private vistos As New HashSet(Of Form)
+    Private WithEvents relogio, caixas As Timer
     Private aoMostrar As Action(Of frmMain)
 
     Public ReadOnly Property Pasta As String
@@ -38,12 +37,13 @@ Public Module Programa
         Mensagens.Clear()
         Resposta = DialogResult.OK
         AoAbrirDialogo = Nothing
-        vistos.Clear()
         dSetNewMovimento = New DataSet : dSetCadastro = New DataSet : dSetPagamento = New DataSet
         dSetItem = New DataSet : dSetRelatorio = New DataSet : dSetConfig = New DataSet
         intCodCliente = 0
         relogio = New Timer With {.Interval = 50}
+        caixas = New Timer With {.Interval = 50}
         relogio.Start()
+        caixas.Start()
     End Sub
 
     ''' <summary>Runs Module1.Main, calls acao once the main window is shown, then closes it.</summary>
@@ -52,6 +52,7 @@ Public Module Programa
         aoMostrar = acao
         Module1.Main()
         relogio.Stop()
+        caixas.Stop()
     End Sub
 
     ''' <summary>Shows the program's main window (its Load runs, as under Sub Main) and returns it.</summary>
@@ -66,33 +67,32 @@ Public Module Programa
 
     Public Sub FecharPrograma()
         relogio.Stop()
+        caixas.Stop()
         agenda.My.MyProject.Forms.frmMain.Dispose()
+    End Sub
+
+    ' Message boxes are answered by a timer of their own: Mono's timer does not tick inside its
+    ' own Tick, so a message box that a dialog handler opens is answered all the same.
+    Private Sub caixas_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles caixas.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If f.Visible AndAlso f.GetType().Name = "MessageBoxForm" Then
+                Mensagens.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                f.DialogResult = Resposta
+            End If
+        Next
     End Sub
 
     Private Sub relogio_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles relogio.Tick
         Dim principal As frmMain = Nothing
-        ' The newest form first: a message box over a dialog is answered before the dialog.
+        ' The newest form first: a dialog over the main window is handled before the window's action.
         For Each f As Form In Application.OpenForms.Cast(Of Form)().Reverse().ToList()
             If Not f.Visible Then Continue For
             If f.GetType().Name = "MessageBoxForm" Then
-                Mensagens.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
-                f.DialogResult = Resposta
                 Return
             ElseIf f.Modal Then
-                ' Handled once, in a timer of its own: Mono's timer does not tick inside its own
-                ' Tick, so a message box that the handler opens is answered by this one.
-                If vistos.Add(f) Then
-                    Dim dialogo As Form = f
-                    AddHandler dialogo.VisibleChanged, Sub() If Not dialogo.Visible Then vistos.Remove(dialogo)
-                    Dim umaVez As New Timer With {.Interval = 1}
-                    AddHandler umaVez.Tick, Sub()
-                                                umaVez.Stop()
-                                                If AoAbrirDialogo Is Nothing OrElse Not AoAbrirDialogo(dialogo) Then
-                                                    Mensagens.Add(dialogo.Name)
-                                                    dialogo.Close()
-                                                End If
-                                            End Sub
-                    umaVez.Start()
+                If AoAbrirDialogo Is Nothing OrElse Not AoAbrirDialogo(f) Then
+                    Mensagens.Add(f.Name)
+                    f.Close()
                 End If
                 Return
             ElseIf TypeOf f Is frmMain Then
