@@ -23,7 +23,8 @@ Module Module1
     Public intIdPagamento As Long
     Public intTemp As Integer
     Public intIndexItem As Integer
-    Public intIdItem As Long
+    ' -1 (no item chosen): frmItem's first save inserts; 0 would update no row.
+    Public intIdItem As Long = -1
 
     Public novaCompra As Boolean
     Public novoMovimento, novoPagamento, movimentoSelecionado As Boolean

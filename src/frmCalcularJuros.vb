@@ -255,7 +255,7 @@ Public Class frmCalcularJuros
 
     Private Sub txtValorI_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtValorI.KeyPress
         If nonNumberEntered = True Then
-
+            e.Handled = True
         Else
             Select Case e.KeyChar
                 Case Chr(Keys.Back)

@@ -227,4 +227,83 @@ Public Class ContaTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ItemIncluidoAlteradoEExcluidoNoCadastro()
+        Dim f As frmMain = AbrirPrograma()
+        Mensagens.Clear()
+        Try
+            Sql("INSERT INTO item (NomeItem, ValorItem) VALUES ('Arroz', 5)")
+            f.PreencherComboItem()
+            Dim vistos As New List(Of String)
+            Dim estado = Function() String.Join(";", Tabela("SELECT NomeItem, ValorItem FROM item ORDER BY NomeItem").Rows.Cast(Of DataRow).Select(Function(r) r(0) & "=" & r(1))) &
+                                    "|" & String.Join(";", f.txtHistorico.Items.Cast(Of Object))
+            ' First typed in the blank form; opened again, the form shows it, to change and delete.
+            AoAbrirDialogo = Function(d)
+                                 Dim i As frmItem = CType(d, frmItem)
+                                 Try
+                                     If vistos.Count > 0 Then vistos.Add(i.txtNomeItem.Text & "=" & i.txtValorItem.Text)
+                                     If vistos.Count = 0 Then i.txtNomeItem.Text = "Sabão"
+                                     i.txtValorItem.Text = If(vistos.Count = 0, "12,50", "20,00")
+                                     i.btnSalvarItem.PerformClick()
+                                     vistos.Add(estado())
+                                     If vistos.Count = 1 Then Return True
+                                     Resposta = DialogResult.Cancel
+                                     i.btnExcluirItem.PerformClick()
+                                     Resposta = DialogResult.OK
+                                     i.btnExcluirItem.PerformClick()
+                                     vistos.Add(estado())
+                                 Finally
+                                     i.Close()
+                                 End Try
+                                 Return True
+                             End Function
+            Evento(f.picItem, "OnClick", EventArgs.Empty)
+            f.mnuCadItem.PerformClick()
+            Assert.Equal({"Arroz=5;Sabão=12,5|Arroz;Sabão", "Sabão=12,50", "Arroz=5;Sabão=20|Arroz;Sabão", "Arroz=5|Arroz"}, vistos)
+            Dim excluir As String = "O item selecionado será excluído." & vbNewLine & "Confirma a exclusão?"
+            Assert.Equal({"Item gravado com sucesso!", "Item gravado com sucesso!", excluir, excluir}, Mensagens)
+        Finally
+            FecharPrograma()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub JurosPorAtrasoVoltamAoValor()
+        Dim f As frmMain = AbrirPrograma()
+        Mensagens.Clear()
+        Try
+            Sql("UPDATE Cliente2 SET juros=3 WHERE codcliente=parCod", NovoCliente(f, "Edu"))
+            EscolherCliente(f, "Edu")
+            f.txtDinheiro.Text = "200,00"
+            Dim lido As String = Nothing
+            AoAbrirDialogo = Function(d)
+                                 Dim j As frmCalcularJuros = CType(d, frmCalcularJuros)
+                                 Try
+                                     lido = j.txtTaxa.Text & "|" & j.txtValorI.Text & "|" & Tecla(j.txtValorI, Keys.A, "a"c)
+                                     j.btnCalcular.PerformClick()
+                                     ' Dates picked in the calendar: the due date, then the start date.
+                                     Evento(j.picF, "OnClick", EventArgs.Empty)
+                                     j.calendario.SetDate(New Date(2024, 3, 16))
+                                     Evento(j.picI, "OnClick", EventArgs.Empty)
+                                     j.calendario.SetDate(New Date(2024, 3, 16))
+                                     j.btnCalcular.PerformClick()
+                                     j.calendario.SetDate(New Date(2024, 3, 1))
+                                     lido &= "|" & j.txtDias.Text
+                                     j.btnCalcular.PerformClick()
+                                     j.btnOk.PerformClick()
+                                 Finally
+                                     j.Close()
+                                 End Try
+                                 Return True
+                             End Function
+            Evento(f.picJuros, "OnClick", EventArgs.Empty)
+            Assert.Equal("3,00|200,00|True|15", lido)
+            ' 200 + (3 / 3000 × 200) × 15 days
+            Assert.Equal("203,00", f.txtDinheiro.Text)
+            Assert.Equal({"Uma das datas não foi aceita. Corrigir.", "Data inicial maior ou igual que a final. Corrigir."}, Mensagens)
+        Finally
+            FecharPrograma()
+        End Try
+    End Sub
+
 End Class
