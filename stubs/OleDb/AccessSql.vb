@@ -1,15 +1,15 @@
 ' Part of the stand-in for the Access OLE DB provider (Microsoft.ACE.OLEDB.12.0), which hands
 ' the work to SQLite through Mono.Data.Sqlite. This file turns Access SQL into SQLite's SQL and
-' holds the Access functions (IIf, Format, Year, Month, Day, Nz) registered with SQLite.
+' holds the Access functions (IIf, Format, Year, Month) registered with SQLite.
 '
 ' Dates are stored as text in one sortable form, yyyy-MM-dd HH:mm:ss (DateText), which
-' Mono.Data.Sqlite reads back as Date from DATETIME columns; Now, Date() and #m/d/yyyy# become
+' Mono.Data.Sqlite reads back as Date from DATETIME columns; Now and #m/d/yyyy# become
 ' literals in that same form, so comparisons and ORDER BY work on dates.
 '
 ' Parameters follow Access: every distinct name in the text that is not a keyword, function,
 ' table or column of the tables named in the statement, alias (AS x) or qualifier (x.y) is a
 ' parameter; the distinct names, in order of first appearance, take the added values by
-' position. Each "?" is a parameter of its own.
+' position.
 
 Imports System.Globalization
 Imports System.Text
@@ -27,7 +27,6 @@ Namespace Global.System.Data.OleDb
             Bracket
             Str
             Num
-            DateLit
             Punct
         End Enum
 
@@ -42,30 +41,18 @@ Namespace Global.System.Data.OleDb
         End Class
 
         Private Shared ReadOnly Keywords As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
-            "SELECT", "DISTINCT", "DISTINCTROW", "ALL", "TOP", "PERCENT", "FROM", "WHERE", "AND", "OR",
-            "NOT", "IN", "IS", "NULL", "LIKE", "BETWEEN", "AS", "ON", "INNER", "LEFT", "RIGHT", "OUTER",
-            "JOIN", "FULL", "CROSS", "ORDER", "BY", "GROUP", "HAVING", "ASC", "DESC", "INSERT", "INTO",
-            "VALUES", "UPDATE", "SET", "DELETE", "UNION", "EXISTS", "CASE", "WHEN", "THEN", "ELSE",
-            "END", "TRUE", "FALSE", "LIMIT", "OFFSET", "MOD", "ANY", "SOME", "ESCAPE", "XOR", "EQV",
-            "IMP", "COLLATE"}
-
-        ' Access function -> SQLite function of the same meaning.
-        Private Shared ReadOnly Renamed As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase) From {
-            {"UCase", "upper"}, {"LCase", "lower"}, {"Len", "length"}, {"Mid", "substr"}}
+            "SELECT", "FROM", "WHERE", "AND", "OR", "IN", "IS", "NULL", "BETWEEN", "AS", "ON", "INNER",
+            "LEFT", "JOIN", "ORDER", "BY", "GROUP", "DESC", "INSERT", "INTO", "VALUES", "UPDATE", "SET",
+            "DELETE"}
 
         ' Access column types (CREATE TABLE / ALTER TABLE) -> SQLite declared types that
-        ' Mono.Data.Sqlite reads back as .NET types (REAL gives Single, DOUBLE Double, BIT Boolean,
-        ' INTEGER Long, DATETIME Date). Money is kept as Double.
+        ' Mono.Data.Sqlite reads back as .NET types (REAL gives Single, INTEGER Long; DOUBLE and
+        ' DATETIME stay as written and give Double and Date). Money is kept as Double.
         Private Shared ReadOnly DdlTypes As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase) From {
-            {"LONG", "INTEGER"}, {"INT", "INTEGER"}, {"SHORT", "SMALLINT"}, {"BYTE", "TINYINT"},
-            {"SINGLE", "REAL"}, {"CURRENCY", "DOUBLE"}, {"MONEY", "DOUBLE"}, {"NUMBER", "DOUBLE"},
-            {"FLOAT", "DOUBLE"}, {"MEMO", "TEXT"}, {"LONGTEXT", "TEXT"}, {"LONGCHAR", "TEXT"},
-            {"NOTE", "TEXT"}, {"YESNO", "BIT"}, {"LOGICAL", "BIT"}, {"BOOLEAN", "BIT"},
-            {"DATE", "DATETIME"}, {"TIME", "DATETIME"}, {"TIMESTAMP", "DATETIME"},
-            {"OLEOBJECT", "BLOB"}, {"LONGBINARY", "BLOB"}, {"BINARY", "BLOB"}}
+            {"LONG", "INTEGER"}, {"SINGLE", "REAL"}, {"MEMO", "TEXT"}}
 
         Private Shared ReadOnly TextTypes As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
-            "TEXT", "VARCHAR", "CHAR", "NCHAR", "NVARCHAR", "STRING", "MEMO", "LONGTEXT", "LONGCHAR", "NOTE"}
+            "TEXT", "MEMO"}
 
         Private Shared registered As Boolean
 
@@ -77,8 +64,6 @@ Namespace Global.System.Data.OleDb
             SqliteFunction.RegisterFunction(GetType(FormatFunction))
             SqliteFunction.RegisterFunction(GetType(YearFunction))
             SqliteFunction.RegisterFunction(GetType(MonthFunction))
-            SqliteFunction.RegisterFunction(GetType(DayFunction))
-            SqliteFunction.RegisterFunction(GetType(NzFunction))
             SqliteFunction.RegisterFunction(GetType(TextCollation))
         End Sub
 
@@ -86,30 +71,9 @@ Namespace Global.System.Data.OleDb
             Return d.ToString(DateFormat, CultureInfo.InvariantCulture)
         End Function
 
-        ''' <summary>True when s is a date in the stored text form (or another ISO 8601 form).</summary>
+        ''' <summary>True when s is a date in the stored text form.</summary>
         Friend Shared Function IsStoredDate(s As String, ByRef d As DateTime) As Boolean
-            Return DateTime.TryParseExact(s.Trim(), {DateFormat, "yyyy-MM-dd HH:mm:ss.FFFFFFF", "yyyy-MM-dd",
-                    "yyyy-MM-ddTHH:mm:ss", "yyyy-MM-ddTHH:mm:ss.FFFFFFF"},
-                    CultureInfo.InvariantCulture, DateTimeStyles.None, d)
-        End Function
-
-        ''' <summary>Reads a date from a SQLite value (stored text, Date or an Access day number).</summary>
-        Friend Shared Function ToDate(v As Object, ByRef d As DateTime) As Boolean
-            If v Is Nothing OrElse IsDBNull(v) Then Return False
-            If TypeOf v Is DateTime Then
-                d = CType(v, DateTime)
-                Return True
-            End If
-            If TypeOf v Is String Then
-                If IsStoredDate(CStr(v), d) Then Return True
-                Return DateTime.TryParse(CStr(v), CultureInfo.CurrentCulture, DateTimeStyles.None, d)
-            End If
-            Try
-                d = DateTime.FromOADate(Convert.ToDouble(v))
-                Return True
-            Catch ex As Exception
-                Return False
-            End Try
+            Return DateTime.TryParseExact(s, DateFormat, CultureInfo.InvariantCulture, DateTimeStyles.None, d)
         End Function
 
         ' ---------------------------------------------------------------- script
@@ -133,12 +97,12 @@ Namespace Global.System.Data.OleDb
         ' Writes a token back as SQLite text.
         Private Shared Function Emit(t As Tok) As String
             Select Case t.Kind
-                Case K.Str, K.DateLit
-                    Return "'" & t.Text.Replace("'", "''") & "'"
+                Case K.Str
+                    Return "'" & t.Text & "'"
                 Case K.Bracket
                     Dim parts As String() = t.Text.Split("."c)
                     For i As Integer = 0 To parts.Length - 1
-                        parts(i) = """" & parts(i).Replace("""", """""") & """"
+                        parts(i) = """" & parts(i) & """"
                     Next
                     Return String.Join(".", parts)
                 Case Else
@@ -165,40 +129,23 @@ Namespace Global.System.Data.OleDb
                         j += 1
                     End While
                     toks.Add(New Tok(K.Space, " "))
-                ElseIf c = "'"c OrElse c = """"c Then
-                    ' Access takes both '...' and "..." as text; a doubled quote is one quote.
-                    Dim sb As New StringBuilder()
-                    While j < n
-                        If sql(j) = c Then
-                            If j + 1 < n AndAlso sql(j + 1) = c Then
-                                sb.Append(c)
-                                j += 2
-                            Else
-                                Exit While
-                            End If
-                        Else
-                            sb.Append(sql(j))
-                            j += 1
-                        End If
+                ElseIf c = "'"c Then
+                    While j < n AndAlso sql(j) <> "'"c
+                        j += 1
                     End While
+                    toks.Add(New Tok(K.Str, sql.Substring(i + 1, j - i - 1)))
                     j = Math.Min(j + 1, n)
-                    toks.Add(New Tok(K.Str, sb.ToString()))
                 ElseIf c = "["c Then
                     While j < n AndAlso sql(j) <> "]"c
                         j += 1
                     End While
                     toks.Add(New Tok(K.Bracket, sql.Substring(i + 1, j - i - 1)))
                     j = Math.Min(j + 1, n)
-                ElseIf c = "#"c AndAlso sql.IndexOf("#"c, j) > 0 Then
-                    ' #m/d/yyyy [h:mm:ss]# is a date in US order.
+                ElseIf c = "#"c Then
+                    ' #m/d/yyyy# is a date in US order.
                     Dim e As Integer = sql.IndexOf("#"c, j)
-                    Dim d As DateTime
-                    If DateTime.TryParse(sql.Substring(j, e - j), CultureInfo.InvariantCulture, DateTimeStyles.None, d) Then
-                        toks.Add(New Tok(K.DateLit, DateText(d)))
-                        j = e + 1
-                    Else
-                        toks.Add(New Tok(K.Punct, "#"))
-                    End If
+                    toks.Add(New Tok(K.Str, DateText(DateTime.Parse(sql.Substring(j, e - j), CultureInfo.InvariantCulture))))
+                    j = e + 1
                 ElseIf Char.IsDigit(c) OrElse (c = "."c AndAlso j < n AndAlso Char.IsDigit(sql(j))) Then
                     While j < n AndAlso (Char.IsDigit(sql(j)) OrElse sql(j) = "."c)
                         j += 1
@@ -210,7 +157,6 @@ Namespace Global.System.Data.OleDb
                     End While
                     toks.Add(New Tok(K.Word, sql.Substring(i, j - i)))
                 Else
-                    If j < n AndAlso Array.IndexOf({"<>", "<=", ">=", "!=", "||"}, sql.Substring(i, 2)) >= 0 Then j += 1
                     toks.Add(New Tok(K.Punct, sql.Substring(i, j - i)))
                 End If
                 toks(toks.Count - 1).Source = sql.Substring(i, j - i)
@@ -255,23 +201,15 @@ Namespace Global.System.Data.OleDb
         Friend Shared Function Translate(sql As String, schema As Dictionary(Of String, HashSet(Of String)),
                                          valuesGiven As Integer, ByRef paramCount As Integer) As String
             Dim toks As List(Of Tok) = Tokenize(sql)
-            ' Drop trailing ";" so LIMIT can go at the end.
-            While toks.Count > 0 AndAlso (toks(toks.Count - 1).Kind = K.Space OrElse IsPunct(toks(toks.Count - 1), ";"))
-                toks.RemoveAt(toks.Count - 1)
-            End While
             paramCount = 0
             Dim first As Integer = NextTok(toks, -1)
-            If first < toks.Count AndAlso (IsWord(toks(first), "CREATE") OrElse IsWord(toks(first), "ALTER") OrElse IsWord(toks(first), "DROP")) Then
+            If first < toks.Count AndAlso (IsWord(toks(first), "CREATE") OrElse IsWord(toks(first), "ALTER")) Then
                 Return TranslateDdl(toks)
             End If
 
             Dim skip As New HashSet(Of Integer)
-            Dim before As New Dictionary(Of Integer, String)
-            Dim addBefore = Sub(at As Integer, s As String)
-                                If before.ContainsKey(at) Then before(at) &= s Else before(at) = s
-                            End Sub
 
-            ' DELETE * FROM t / DELETE t.* FROM t -> DELETE FROM t
+            ' DELETE * FROM t -> DELETE FROM t
             If first < toks.Count AndAlso IsWord(toks(first), "DELETE") Then
                 Dim j As Integer = NextTok(toks, first)
                 While j < toks.Count AndAlso Not IsWord(toks(j), "FROM")
@@ -293,33 +231,20 @@ Namespace Global.System.Data.OleDb
                 If schema.ContainsKey(t.Text) Then columns.UnionWith(schema(t.Text))
             Next
 
-            ' Access names unaliased expressions of the SELECT list Expr1000, Expr1001 ...
-            NameExpressions(toks, addBefore)
-
-            ' SELECT TOP n ... -> SELECT ... LIMIT n, at the end of the (sub)query.
+            ' SELECT TOP n ... -> SELECT ... LIMIT n
+            Dim limit As String = ""
             For i As Integer = 0 To toks.Count - 1
                 If Not IsWord(toks(i), "TOP") Then Continue For
                 Dim nx As Integer = NextTok(toks, i)
                 If nx >= toks.Count OrElse toks(nx).Kind <> K.Num Then Continue For
                 skip.Add(i)
                 skip.Add(nx)
-                Dim depth As Integer = 0
-                Dim e As Integer = nx + 1
-                While e < toks.Count
-                    If IsPunct(toks(e), "(") Then depth += 1
-                    If IsPunct(toks(e), ")") Then
-                        depth -= 1
-                        If depth < 0 Then Exit While
-                    End If
-                    e += 1
-                End While
-                addBefore(e, " LIMIT " & toks(nx).Text & " ")
+                limit = " LIMIT " & toks(nx).Text
             Next
 
             Dim paramIndex As New Dictionary(Of String, Integer)(StringComparer.OrdinalIgnoreCase)
             Dim sb As New StringBuilder()
             For i As Integer = 0 To toks.Count - 1
-                If before.ContainsKey(i) Then sb.Append(before(i))
                 If skip.Contains(i) Then Continue For
                 Dim t As Tok = toks(i)
                 Dim p As Integer = PrevTok(toks, i)
@@ -331,36 +256,13 @@ Namespace Global.System.Data.OleDb
 
                 If isName AndAlso Not afterDot AndAlso Not aliases.Contains(name) AndAlso
                         Not columns.Contains(name) AndAlso Not schema.ContainsKey(name) Then
-                    If t.Kind = K.Word AndAlso isCall Then
-                        ' Function call: Now() and Date() give literals, some names change.
-                        If IsWord(t, "Now") OrElse IsWord(t, "Date") Then
-                            Dim close As Integer = NextTok(toks, nx)
-                            If close < toks.Count AndAlso IsPunct(toks(close), ")") Then
-                                sb.Append(NowLiteral(IsWord(t, "Date")))
-                                skip.Add(nx)
-                                skip.Add(close)
-                                Continue For
-                            End If
-                        End If
-                        sb.Append(If(Renamed.ContainsKey(name), Renamed(name), name))
+                    ' Function calls and keywords stay as they are; Now gives a literal.
+                    If t.Kind = K.Word AndAlso (isCall OrElse Keywords.Contains(name)) Then
+                        sb.Append(name)
                         Continue For
                     End If
                     If t.Kind = K.Word AndAlso IsWord(t, "Now") Then
-                        sb.Append(NowLiteral(False))
-                        Continue For
-                    End If
-                    If t.Kind = K.Word AndAlso Keywords.Contains(name) Then
-                        If IsWord(t, "TRUE") Then
-                            sb.Append("-1")
-                        ElseIf IsWord(t, "FALSE") Then
-                            sb.Append("0")
-                        ElseIf IsWord(t, "DISTINCTROW") Then
-                            sb.Append("DISTINCT")
-                        ElseIf IsWord(t, "MOD") Then
-                            sb.Append("%")
-                        Else
-                            sb.Append(name)
-                        End If
+                        sb.Append("'" & DateText(DateTime.Now) & "'")
                         Continue For
                     End If
                     ' A parameter.
@@ -376,74 +278,12 @@ Namespace Global.System.Data.OleDb
                     Continue For
                 End If
 
-                If IsPunct(t, "?") Then
-                    paramCount += 1
-                    sb.Append("@p" & paramCount)
-                ElseIf IsPunct(t, "&") Then
-                    sb.Append("||")
-                Else
-                    sb.Append(Emit(t))
-                End If
+                sb.Append(Emit(t))
             Next
-            If before.ContainsKey(toks.Count) Then sb.Append(before(toks.Count))
-            Return sb.ToString()
+            Return sb.ToString() & limit
         End Function
 
-        Private Shared Function NowLiteral(dateOnly As Boolean) As String
-            Dim d As DateTime = If(dateOnly, DateTime.Today, DateTime.Now)
-            Return "'" & DateText(d) & "'"
-        End Function
-
-        ' Adds "AS Expr1000" ... to the unaliased expressions of the outer SELECT list.
-        Private Shared Sub NameExpressions(toks As List(Of Tok), addBefore As Action(Of Integer, String))
-            Dim s As Integer = -1
-            Dim depth As Integer = 0
-            For i As Integer = 0 To toks.Count - 1
-                If IsPunct(toks(i), "(") Then depth += 1
-                If IsPunct(toks(i), ")") Then depth -= 1
-                If depth = 0 AndAlso IsWord(toks(i), "SELECT") Then
-                    s = i
-                    Exit For
-                End If
-            Next
-            If s < 0 Then Return
-            Dim j As Integer = NextTok(toks, s)
-            While j < toks.Count AndAlso (IsWord(toks(j), "DISTINCT") OrElse IsWord(toks(j), "DISTINCTROW") OrElse
-                    IsWord(toks(j), "ALL") OrElse IsWord(toks(j), "TOP") OrElse IsWord(toks(j), "PERCENT") OrElse
-                    (toks(j).Kind = K.Num AndAlso IsWord(toks(PrevTok(toks, j)), "TOP")))
-                j = NextTok(toks, j)
-            End While
-            Dim exprNo As Integer = 1000
-            Dim item As New List(Of Integer)
-            depth = 0
-            While True
-                Dim ends As Boolean = j >= toks.Count
-                If Not ends Then
-                    If IsPunct(toks(j), "(") Then depth += 1
-                    If IsPunct(toks(j), ")") Then depth -= 1
-                    ends = depth < 0 OrElse (depth = 0 AndAlso (IsPunct(toks(j), ",") OrElse IsWord(toks(j), "FROM") OrElse
-                        IsWord(toks(j), "UNION") OrElse IsWord(toks(j), "INTO")))
-                End If
-                If ends Then
-                    Dim c As Integer = item.Count
-                    Dim simple As Boolean = c = 0 OrElse
-                        (c = 1 AndAlso (toks(item(0)).Kind = K.Word OrElse toks(item(0)).Kind = K.Bracket OrElse IsPunct(toks(item(0)), "*"))) OrElse
-                        (c = 3 AndAlso IsPunct(toks(item(1)), ".")) OrElse
-                        (c >= 2 AndAlso IsWord(toks(item(c - 2)), "AS"))
-                    If Not simple Then
-                        addBefore(item(c - 1) + 1, " AS Expr" & exprNo & " ")
-                        exprNo += 1
-                    End If
-                    item.Clear()
-                    If j >= toks.Count OrElse Not IsPunct(toks(j), ",") Then Exit While
-                ElseIf toks(j).Kind <> K.Space Then
-                    item.Add(j)
-                End If
-                j += 1
-            End While
-        End Sub
-
-        ' CREATE / ALTER / DROP: Access column types -> SQLite's; no parameters.
+        ' CREATE / ALTER: Access column types -> SQLite's; no parameters.
         Private Shared Function TranslateDdl(toks As List(Of Tok)) As String
             Dim isCreate As Boolean = IsWord(toks(NextTok(toks, -1)), "CREATE")
             Dim sb As New StringBuilder()
@@ -467,25 +307,14 @@ Namespace Global.System.Data.OleDb
                     Continue While
                 ElseIf expectName AndAlso (t.Kind = K.Word OrElse t.Kind = K.Bracket) Then
                     expectName = False
-                    expectType = Not (t.Kind = K.Word AndAlso Array.IndexOf({"CONSTRAINT", "PRIMARY", "FOREIGN", "UNIQUE", "CHECK"}, t.Text.ToUpperInvariant()) >= 0)
+                    expectType = True
                 ElseIf expectType AndAlso t.Kind = K.Word Then
                     expectType = False
                     Dim u As String = t.Text.ToUpperInvariant()
-                    If u = "COUNTER" OrElse u = "AUTOINCREMENT" OrElse u = "IDENTITY" Then
-                        ' COUNTER [(seed, step)] [CONSTRAINT name] [PRIMARY KEY]
+                    If u = "COUNTER" Then
+                        ' COUNTER [PRIMARY KEY]
                         sb.Append("INTEGER PRIMARY KEY AUTOINCREMENT")
                         Dim j As Integer = NextTok(toks, i)
-                        If j < toks.Count AndAlso IsPunct(toks(j), "(") Then
-                            While j < toks.Count AndAlso Not IsPunct(toks(j), ")")
-                                j += 1
-                            End While
-                            i = j
-                            j = NextTok(toks, j)
-                        End If
-                        If j < toks.Count AndAlso IsWord(toks(j), "CONSTRAINT") Then
-                            i = NextTok(toks, j)
-                            j = NextTok(toks, i)
-                        End If
                         If j < toks.Count AndAlso IsWord(toks(j), "PRIMARY") Then
                             i = NextTok(toks, j)
                         End If
@@ -515,11 +344,6 @@ Namespace Global.System.Data.OleDb
                         i += 1
                         Continue While
                     End If
-                ElseIf IsWord(t, "WITH") AndAlso NextTok(toks, i) < toks.Count AndAlso
-                        toks(NextTok(toks, i)).Text.ToUpperInvariant().StartsWith("COMP") Then
-                    ' WITH COMPRESSION (Unicode compression of text columns) has no SQLite meaning.
-                    i = NextTok(toks, i) + 1
-                    Continue While
                 End If
                 sb.Append(Emit(t))
                 i += 1
@@ -531,86 +355,35 @@ Namespace Global.System.Data.OleDb
 
     ' ---------------------------------------------------------------- Access functions
 
+    ' IIf(condition, yes, no): the condition is SQLite's 1/0 (or Null) of a comparison.
     <SqliteFunction(Name:="IIF", Arguments:=3, FuncType:=FunctionType.Scalar)>
     Friend NotInheritable Class IIfFunction
         Inherits SqliteFunction
         Public Overrides Function Invoke(args As Object()) As Object
             Dim c As Object = args(0)
-            Dim yes As Boolean = False
-            If c IsNot Nothing AndAlso Not IsDBNull(c) Then
-                Dim d As Double
-                If TypeOf c Is String Then
-                    yes = Double.TryParse(CStr(c), NumberStyles.Float, CultureInfo.InvariantCulture, d) AndAlso d <> 0
-                Else
-                    yes = Convert.ToDouble(c) <> 0
-                End If
-            End If
+            Dim yes As Boolean = c IsNot Nothing AndAlso Not IsDBNull(c) AndAlso Convert.ToDouble(c) <> 0
             Return If(yes, args(1), args(2))
         End Function
     End Class
 
-    ' Format(value, pattern) as VB's Format under the current culture; stored dates format as dates.
+    ' Format(value, pattern) as VB's Format under the current culture.
     <SqliteFunction(Name:="FORMAT", Arguments:=2, FuncType:=FunctionType.Scalar)>
     Friend NotInheritable Class FormatFunction
         Inherits SqliteFunction
         Public Overrides Function Invoke(args As Object()) As Object
             Dim v As Object = args(0)
             If v Is Nothing OrElse IsDBNull(v) Then Return DBNull.Value
-            Dim pattern As String = If(IsDBNull(args(1)), "", CStr(args(1)))
-            Dim d As DateTime
-            If TypeOf v Is String AndAlso AccessSql.IsStoredDate(CStr(v), d) Then
-                Return Format(d, DatePattern(pattern))
-            End If
-            Return Format(v, pattern)
-        End Function
-
-        ' Access date patterns: m is the month except next to hours or seconds, n is the minute,
-        ' h is 0-23 unless AM/PM is given.
-        Private Shared Function DatePattern(p As String) As String
-            If p = "" OrElse Array.IndexOf({"general date", "long date", "medium date", "short date", "long time",
-                    "medium time", "short time"}, p.ToLowerInvariant()) >= 0 Then Return p
-            Dim ampm As Boolean = p.ToUpperInvariant().Contains("AM/PM")
-            Dim sb As New Text.StringBuilder()
-            Dim i As Integer = 0
-            While i < p.Length
-                Dim c As Char = p(i)
-                Dim j As Integer = i
-                While j < p.Length AndAlso Char.ToLowerInvariant(p(j)) = Char.ToLowerInvariant(c)
-                    j += 1
-                End While
-                Dim run As String = p.Substring(i, j - i)
-                Select Case Char.ToLowerInvariant(c)
-                    Case "m"c
-                        Dim prev As String = p.Substring(0, i).TrimEnd(":"c, " "c).ToLowerInvariant()
-                        Dim nxt As String = p.Substring(j).TrimStart(":"c, " "c).ToLowerInvariant()
-                        Dim minute As Boolean = run.Length <= 2 AndAlso (prev.EndsWith("h") OrElse nxt.StartsWith("s"))
-                        sb.Append(If(minute, run.ToLowerInvariant(), run.ToUpperInvariant()))
-                    Case "n"c
-                        sb.Append(New String("m"c, run.Length))
-                    Case "h"c
-                        sb.Append(If(ampm, run.ToLowerInvariant(), run.ToUpperInvariant()))
-                    Case "a"c
-                        If p.Substring(i).ToUpperInvariant().StartsWith("AM/PM") Then
-                            sb.Append("tt")
-                            j = i + 5
-                        Else
-                            sb.Append(run)
-                        End If
-                    Case Else
-                        sb.Append(run)
-                End Select
-                i = j
-            End While
-            Return sb.ToString()
+            Return Format(v, CStr(args(1)))
         End Function
     End Class
 
+    ' Year/Month of a stored date; Null otherwise.
     Friend MustInherit Class DatePartFunction
         Inherits SqliteFunction
         Protected MustOverride Function Part(d As DateTime) As Integer
         Public Overrides Function Invoke(args As Object()) As Object
             Dim d As DateTime
-            If AccessSql.ToDate(args(0), d) Then Return CLng(Part(d))
+            If TypeOf args(0) Is String AndAlso AccessSql.IsStoredDate(CStr(args(0)), d) Then Return CLng(Part(d))
             Return DBNull.Value
         End Function
     End Class
@@ -631,14 +404,6 @@ Namespace Global.System.Data.OleDb
         End Function
     End Class
 
-    <SqliteFunction(Name:="DAY", Arguments:=1, FuncType:=FunctionType.Scalar)>
-    Friend NotInheritable Class DayFunction
-        Inherits DatePartFunction
-        Protected Overrides Function Part(d As DateTime) As Integer
-            Return d.Day
-        End Function
-    End Class
-
     ' Collation of text columns: case-insensitive, accented letters sorted with their base letter.
     <SqliteFunction(Name:=TextCollation.Name, FuncType:=FunctionType.Collation)>
     Friend NotInheritable Class TextCollation
@@ -646,16 +411,6 @@ Namespace Global.System.Data.OleDb
         Friend Const Name As String = "ACCESSTEXT"
         Public Overrides Function Compare(param1 As String, param2 As String) As Integer
             Return String.Compare(param1, param2, CultureInfo.InvariantCulture, CompareOptions.IgnoreCase)
-        End Function
-    End Class
-
-    ' Nz(value, ifNull): the value, or ifNull when it is Null.
-    <SqliteFunction(Name:="NZ", Arguments:=2, FuncType:=FunctionType.Scalar)>
-    Friend NotInheritable Class NzFunction
-        Inherits SqliteFunction
-        Public Overrides Function Invoke(args As Object()) As Object
-            If args(0) Is Nothing OrElse IsDBNull(args(0)) Then Return args(1)
-            Return args(0)
         End Function
     End Class
 

@@ -1,8 +1,9 @@
 ' A stand-in for the Access OLE DB provider (Microsoft.ACE.OLEDB.12.0) of System.Data.OleDb,
 ' which Mono does not implement. It hands the work to SQLite through Mono.Data.Sqlite: the
 ' "Data Source" of the connection string is a SQLite database file (fiado.accdb), created from
-' the Access SQL script fiado.sql when missing. Access SQL is turned into SQLite's by AccessSql
-' (AccessSql.vb). Only the members the program uses are here.
+' the Access SQL script fiado.sql next to it when missing. Access SQL is turned into SQLite's by
+' AccessSql (AccessSql.vb). Only the members the program and its tests use are here; SQLite's
+' errors reach them as plain exceptions with SQLite's message.
 
 Imports System.IO
 Imports Mono.Data.Sqlite
@@ -10,54 +11,15 @@ Imports Mono.Data.Sqlite
 Namespace Global.System.Data.OleDb
 
     Public Enum OleDbType
-        Empty
-        SmallInt
         [Integer]
         [Single]
         [Double]
-        Currency
         [Date]
-        BSTR
-        [Boolean]
-        [Decimal]
-        TinyInt
-        UnsignedTinyInt
-        UnsignedSmallInt
-        UnsignedInt
-        BigInt
-        UnsignedBigInt
-        Guid
-        Binary
-        [Char]
-        WChar
         Numeric
-        DBDate
-        DBTime
-        DBTimeStamp
         VarChar
-        LongVarChar
-        VarWChar
-        LongVarWChar
-        VarBinary
-        LongVarBinary
-        [Variant]
     End Enum
 
-    Public Class OleDbException
-        Inherits Common.DbException
-        Public Sub New(message As String, inner As Exception)
-            MyBase.New(message, inner)
-        End Sub
-
-        ' SQLite's message without its first line "SQLite error".
-        Friend Sub New(inner As SqliteException)
-            MyBase.New(inner.Message.Substring(inner.Message.IndexOf(ControlChars.Lf) + 1).Trim(), inner)
-        End Sub
-    End Class
-
     Public Class OleDbConnection
-        Implements IDisposable
-
         Private cn As SqliteConnection
         Private tables As Dictionary(Of String, HashSet(Of String))
 
@@ -70,21 +32,19 @@ Namespace Global.System.Data.OleDb
             Me.ConnectionString = connectionString
         End Sub
 
-        Public ReadOnly Property State As ConnectionState
+        Friend ReadOnly Property State As ConnectionState
             Get
                 Return If(cn Is Nothing, ConnectionState.Closed, ConnectionState.Open)
             End Get
         End Property
 
         ''' <summary>The database file named by "Data Source" in the connection string.</summary>
-        Public ReadOnly Property DataSource As String
+        Private ReadOnly Property DataSource As String
             Get
                 For Each part As String In ConnectionString.Split(";"c)
                     Dim eq As Integer = part.IndexOf("="c)
                     If eq > 0 AndAlso String.Equals(part.Substring(0, eq).Trim(), "Data Source", StringComparison.OrdinalIgnoreCase) Then
-                        Dim file As String = part.Substring(eq + 1).Trim().Trim(""""c, "'"c)
-                        If Path.DirectorySeparatorChar = "/"c Then file = file.Replace("\"c, "/"c)
-                        Return file
+                        Return part.Substring(eq + 1).Trim()
                     End If
                 Next
                 Return ""
@@ -97,26 +57,21 @@ Namespace Global.System.Data.OleDb
             If file = "" Then Throw New InvalidOperationException("The ConnectionString property has not been initialized.")
             AccessSql.RegisterFunctions()
             Dim create As Boolean = Not IO.File.Exists(file)
-            Dim script As String = Nothing
-            If create Then
-                script = Path.Combine(Path.GetDirectoryName(Path.GetFullPath(file)), "fiado.sql")
-                If Not IO.File.Exists(script) Then script = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "fiado.sql")
-                If Not IO.File.Exists(script) Then Throw New OleDbException("Could not find file '" & file & "'.", Nothing)
-            End If
+            Dim script As String = Path.Combine(Path.GetDirectoryName(Path.GetFullPath(file)), "fiado.sql")
+            If create AndAlso Not IO.File.Exists(script) Then Throw New FileNotFoundException("Could not find file '" & file & "'.")
             Dim c As New SqliteConnection("Data Source=" & file & ";Version=3;Pooling=False")
             Try
                 c.Open()
             Catch ex As SqliteException
-                Throw New OleDbException(ex)
+                Throw Failure(ex)
             End Try
             cn = c
             tables = Nothing
             If create Then
                 Try
                     For Each statement As String In AccessSql.SplitScript(IO.File.ReadAllText(script))
-                        Using cmd As New OleDbCommand(statement, Me)
-                            cmd.ExecuteNonQuery()
-                        End Using
+                        Dim cmd As New OleDbCommand(statement, Me)
+                        cmd.ExecuteNonQuery()
                     Next
                 Catch ex As Exception
                     Close()
@@ -134,9 +89,10 @@ Namespace Global.System.Data.OleDb
             tables = Nothing
         End Sub
 
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Close()
-        End Sub
+        ''' <summary>SQLite's error without the first line of its message, "SQLite error".</summary>
+        Friend Shared Function Failure(ex As SqliteException) As Exception
+            Return New Exception(ex.Message.Substring(ex.Message.IndexOf(ControlChars.Lf) + 1).Trim(), ex)
+        End Function
 
         Friend ReadOnly Property Sqlite As SqliteConnection
             Get
@@ -176,52 +132,30 @@ Namespace Global.System.Data.OleDb
         End Sub
     End Class
 
+    ' Values bind by position, so a parameter keeps only its type and value.
     Public Class OleDbParameter
-        Public Property ParameterName As String
-        Public Property OleDbType As OleDbType
-        Public Property Size As Integer
+        Private ReadOnly dbType As OleDbType
         Public Property Value As Object
 
-        Public Sub New()
+        Friend Sub New(type As OleDbType)
+            dbType = type
         End Sub
 
-        Public Sub New(name As String, type As OleDbType, Optional size As Integer = 0)
-            ParameterName = name
-            OleDbType = type
-            Me.Size = size
-        End Sub
-
-        ''' <summary>The value as SQLite stores it: dates as AccessSql.DateFormat text, Yes as -1.</summary>
+        ''' <summary>The value as SQLite stores it: dates as AccessSql.DateFormat text.</summary>
         Friend Function SqliteValue() As Object
             Dim v As Object = Value
             If v Is Nothing OrElse IsDBNull(v) Then Return DBNull.Value
-            Select Case OleDbType
-                Case OleDbType.Date, OleDbType.DBDate, OleDbType.DBTimeStamp, OleDbType.DBTime
+            Select Case dbType
+                Case OleDbType.Date
                     If TypeOf v Is String Then
-                        If CStr(v).Trim() = "" Then Return DBNull.Value
                         Return AccessSql.DateText(DateTime.Parse(CStr(v), Globalization.CultureInfo.CurrentCulture))
                     End If
-                    If TypeOf v Is DateTime Then Return AccessSql.DateText(CType(v, DateTime))
-                    Return AccessSql.DateText(DateTime.FromOADate(Convert.ToDouble(v)))
-                Case OleDbType.Integer, OleDbType.BigInt, OleDbType.SmallInt, OleDbType.TinyInt,
-                     OleDbType.UnsignedTinyInt, OleDbType.UnsignedSmallInt, OleDbType.UnsignedInt, OleDbType.UnsignedBigInt
+                    Return AccessSql.DateText(CType(v, DateTime))
+                Case OleDbType.Integer, OleDbType.Numeric
                     Return Convert.ToInt64(v)
-                Case OleDbType.Numeric
-                    Dim d As Decimal = Convert.ToDecimal(v)
-                    If d = Decimal.Truncate(d) Then Return Convert.ToInt64(d)
-                    Return Convert.ToDouble(d)
-                Case OleDbType.Double, OleDbType.Single, OleDbType.Currency, OleDbType.Decimal
+                Case OleDbType.Double, OleDbType.Single
                     Return Convert.ToDouble(v)
-                Case OleDbType.Boolean
-                    Return If(Convert.ToBoolean(v), -1L, 0L)
-                Case OleDbType.Binary, OleDbType.VarBinary, OleDbType.LongVarBinary
-                    Return v
-                Case OleDbType.Empty, OleDbType.[Variant]
-                    If TypeOf v Is DateTime Then Return AccessSql.DateText(CType(v, DateTime))
-                    If TypeOf v Is Boolean Then Return If(CBool(v), -1L, 0L)
-                    Return v
                 Case Else
-                    If TypeOf v Is DateTime Then Return AccessSql.DateText(CType(v, DateTime))
                     Return Convert.ToString(v)
             End Select
         End Function
@@ -231,55 +165,32 @@ Namespace Global.System.Data.OleDb
         Private ReadOnly list As New List(Of OleDbParameter)
 
         Public Function Add(name As String, type As OleDbType) As OleDbParameter
-            Return Add(New OleDbParameter(name, type))
-        End Function
-
-        Public Function Add(name As String, type As OleDbType, size As Integer) As OleDbParameter
-            Return Add(New OleDbParameter(name, type, size))
-        End Function
-
-        Public Function Add(p As OleDbParameter) As OleDbParameter
+            Dim p As New OleDbParameter(type)
             list.Add(p)
             Return p
         End Function
 
-        ''' <summary>Adds a parameter whose type follows the value (Variant: dates stay dates).</summary>
-        Public Function AddWithValue(name As String, value As Object) As OleDbParameter
-            Dim p As OleDbParameter = Add(name, OleDbType.[Variant])
-            p.Value = value
-            Return p
+        Public Function Add(name As String, type As OleDbType, size As Integer) As OleDbParameter
+            Return Add(name, type)
         End Function
 
-        Public ReadOnly Property Count As Integer
+        Friend ReadOnly Property Count As Integer
             Get
                 Return list.Count
             End Get
         End Property
 
-        Default Public ReadOnly Property Item(index As Integer) As OleDbParameter
+        Default Friend ReadOnly Property Item(index As Integer) As OleDbParameter
             Get
                 Return list(index)
             End Get
         End Property
-
-        Public Sub Clear()
-            list.Clear()
-        End Sub
     End Class
 
     Public Class OleDbCommand
-        Implements IDisposable
-
         Public Property CommandText As String = ""
-        Public Property Connection As OleDbConnection
+        Friend ReadOnly Property Connection As OleDbConnection
         Public ReadOnly Property Parameters As New OleDbParameterCollection
-
-        Public Sub New()
-        End Sub
-
-        Public Sub New(cmdText As String)
-            CommandText = cmdText
-        End Sub
 
         Public Sub New(cmdText As String, connection As OleDbConnection)
             CommandText = cmdText
@@ -295,10 +206,6 @@ Namespace Global.System.Data.OleDb
             Dim sql As String = AccessSql.Translate(CommandText, Connection.Schema, Parameters.Count, n)
             Dim cmd As New SqliteCommand(sql, Connection.Sqlite)
             For i As Integer = 1 To n
-                If i > Parameters.Count Then
-                    cmd.Dispose()
-                    Throw New OleDbException("No value given for one or more required parameters.", Nothing)
-                End If
                 cmd.Parameters.Add(New SqliteParameter("@p" & i, Parameters(i - 1).SqliteValue()))
             Next
             Return cmd
@@ -309,58 +216,33 @@ Namespace Global.System.Data.OleDb
                 Try
                     Dim n As Integer = cmd.ExecuteNonQuery()
                     Dim head As String = cmd.CommandText.TrimStart().ToUpperInvariant()
-                    If head.StartsWith("CREATE") OrElse head.StartsWith("ALTER") OrElse head.StartsWith("DROP") Then
+                    If head.StartsWith("CREATE") OrElse head.StartsWith("ALTER") Then
                         Connection.SchemaChanged()
                     End If
                     Return n
                 Catch ex As SqliteException
-                    Throw New OleDbException(ex)
+                    Throw OleDbConnection.Failure(ex)
                 End Try
             End Using
         End Function
 
-        ''' <summary>First column of the first row; date text from an expression (MAX of a date) comes back as Date.</summary>
         Public Function ExecuteScalar() As Object
             Using cmd As SqliteCommand = ToSqlite("ExecuteScalar")
                 Try
-                    Dim v As Object = cmd.ExecuteScalar()
-                    Dim d As DateTime
-                    If TypeOf v Is String AndAlso CStr(v).Length = AccessSql.DateFormat.Length AndAlso
-                            AccessSql.IsStoredDate(CStr(v), d) Then Return d
-                    Return v
+                    Return cmd.ExecuteScalar()
                 Catch ex As SqliteException
-                    Throw New OleDbException(ex)
+                    Throw OleDbConnection.Failure(ex)
                 End Try
             End Using
         End Function
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-        End Sub
     End Class
 
     Public Class OleDbDataAdapter
-        Implements IDisposable
-
         Public Property SelectCommand As OleDbCommand
 
-        Public Sub New()
-        End Sub
-
-        Public Sub New(selectCommand As OleDbCommand)
-            Me.SelectCommand = selectCommand
-        End Sub
-
-        Public Sub New(selectCommandText As String, selectConnection As OleDbConnection)
-            SelectCommand = New OleDbCommand(selectCommandText, selectConnection)
-        End Sub
-
-        Public Function Fill(dataSet As DataSet) As Integer
-            Return Fill(dataSet, "Table")
-        End Function
-
         ''' <summary>
-        ''' Adds the rows of the query to the table tableName of dataSet, creating the table (or
-        ''' missing columns) as needed. Opens and closes the connection itself when it is closed.
+        ''' Adds the rows of the query to the table tableName of dataSet, creating the table as
+        ''' needed. The connection must be open.
         ''' </summary>
         Public Function Fill(dataSet As DataSet, tableName As String) As Integer
             If dataSet.Tables.Contains(tableName) Then Return Fill(dataSet.Tables(tableName))
@@ -370,11 +252,8 @@ Namespace Global.System.Data.OleDb
             Return t.Rows.Count
         End Function
 
-        Public Function Fill(dataTable As DataTable) As Integer
+        Private Function Fill(dataTable As DataTable) As Integer
             Dim t As DataTable = Query()
-            For Each c As DataColumn In t.Columns
-                If Not dataTable.Columns.Contains(c.ColumnName) Then dataTable.Columns.Add(c.ColumnName, c.DataType)
-            Next
             dataTable.BeginLoadData()
             For Each r As DataRow In t.Rows
                 Dim nr As DataRow = dataTable.NewRow()
@@ -392,56 +271,46 @@ Namespace Global.System.Data.OleDb
         ' when the first row is Null) whose values are all stored dates become Date columns, as
         ' Access returns them.
         Private Function Query() As DataTable
-            Dim conn As OleDbConnection = SelectCommand.Connection
-            Dim opened As Boolean = conn IsNot Nothing AndAlso conn.State = ConnectionState.Closed
-            If opened Then conn.Open()
-            Try
-                Dim t As New DataTable()
-                Using cmd As SqliteCommand = SelectCommand.ToSqlite("Fill")
-                    Try
-                        Using a As New SqliteDataAdapter(cmd)
-                            a.Fill(t)
-                        End Using
-                    Catch ex As SqliteException
-                        Throw New OleDbException(ex)
-                    End Try
-                End Using
-                For i As Integer = 0 To t.Columns.Count - 1
-                    If (t.Columns(i).DataType IsNot GetType(String) AndAlso t.Columns(i).DataType IsNot GetType(Object)) OrElse t.Rows.Count = 0 Then Continue For
-                    Dim dates As Integer = 0
-                    Dim d As DateTime
-                    For Each r As DataRow In t.Rows
-                        If IsDBNull(r(i)) Then Continue For
-                        If Not TypeOf r(i) Is String OrElse CStr(r(i)).Length <> AccessSql.DateFormat.Length OrElse Not AccessSql.IsStoredDate(CStr(r(i)), d) Then
-                            dates = -1
-                            Exit For
-                        End If
-                        dates += 1
-                    Next
-                    If dates > 0 Then
-                        Dim name As String = t.Columns(i).ColumnName
-                        Dim dc As New DataColumn(name & "_date", GetType(DateTime))
-                        t.Columns.Add(dc)
-                        For Each r As DataRow In t.Rows
-                            If Not IsDBNull(r(i)) Then
-                                AccessSql.IsStoredDate(CStr(r(i)), d)
-                                r(dc) = d
-                            End If
-                        Next
-                        t.Columns.RemoveAt(i)
-                        dc.SetOrdinal(i)
-                        dc.ColumnName = name
-                        t.AcceptChanges()
+            Dim t As New DataTable()
+            Using cmd As SqliteCommand = SelectCommand.ToSqlite("Fill")
+                Try
+                    Using a As New SqliteDataAdapter(cmd)
+                        a.Fill(t)
+                    End Using
+                Catch ex As SqliteException
+                    Throw OleDbConnection.Failure(ex)
+                End Try
+            End Using
+            For i As Integer = 0 To t.Columns.Count - 1
+                If (t.Columns(i).DataType IsNot GetType(String) AndAlso t.Columns(i).DataType IsNot GetType(Object)) OrElse t.Rows.Count = 0 Then Continue For
+                Dim dates As Integer = 0
+                Dim d As DateTime
+                For Each r As DataRow In t.Rows
+                    If IsDBNull(r(i)) Then Continue For
+                    If Not TypeOf r(i) Is String OrElse Not AccessSql.IsStoredDate(CStr(r(i)), d) Then
+                        dates = -1
+                        Exit For
                     End If
+                    dates += 1
                 Next
-                Return t
-            Finally
-                If opened Then conn.Close()
-            End Try
+                If dates > 0 Then
+                    Dim name As String = t.Columns(i).ColumnName
+                    Dim dc As New DataColumn(name & "_date", GetType(DateTime))
+                    t.Columns.Add(dc)
+                    For Each r As DataRow In t.Rows
+                        If Not IsDBNull(r(i)) Then
+                            AccessSql.IsStoredDate(CStr(r(i)), d)
+                            r(dc) = d
+                        End If
+                    Next
+                    t.Columns.RemoveAt(i)
+                    dc.SetOrdinal(i)
+                    dc.ColumnName = name
+                    t.AcceptChanges()
+                End If
+            Next
+            Return t
         End Function
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-        End Sub
     End Class
 
 End Namespace
