@@ -332,7 +332,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub txtDia_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
-       txtDia.Click, txtAniversario.Click, txtCep.Click, txtDiaP.Click
+       txtDia.Click, txtAniversario.Click, txtCep.Click, txtDiaP.Click, txtCpf.Click
         Dim controle As MaskedTextBox = CType(sender, MaskedTextBox)
         ' Puts the caret at the start of the mask so typing fills it from the left.
         controle.SelectionStart = 0

@@ -52,10 +52,6 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub txtCpf_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCpf.Click
-        txtCpf.SelectionStart = 0
-    End Sub
-
     Private Sub cmbUF_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbUF.SelectedIndexChanged
         ' Ao carregar o cliente escolhido em cmbNome (cmbNomeClique), a UF não é modificação.
         If Not cmbNomeClique Then
