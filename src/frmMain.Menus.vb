@@ -147,10 +147,8 @@ Partial Public Class frmMain
 
     Private Sub mnuLicenca_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuLicenca.Click
         MsgBox("LICENÇA DE USO DO AgendaME" & vbCrLf & vbCrLf & _
-               "O Serial de ativação vale para uma instalação (um computador) e não pode ser repassado." & vbCrLf & _
                "Sem um Serial válido, o programa funciona como versão não registrada: a lista mostra apenas os 20 primeiros clientes." & vbCrLf & _
-               "Não é permitido alterar, copiar ou distribuir o programa sem autorização do fornecedor." & vbCrLf & _
-               "O programa é fornecido como está; os dados são de responsabilidade do usuário: faça cópias do banco de dados com frequência.", _
+               "Para registrar, peça o Serial de ativação no menu Serial/Obter Serial.", _
                MsgBoxStyle.Information, "Licença de Uso...")
     End Sub
 

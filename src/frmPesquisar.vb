@@ -180,7 +180,7 @@ Public Class frmPesquisar
             txtDiaPesquisar.SelectionStart = 0
             txtDiaPesquisar.Focus()
         Else
-            ' Slashes are put back so ValidateText and DateValue see a full dd/MM/yyyy date.
+            ' Slashes are put back so IsDate and DateValue see a full dd/MM/yyyy date.
             txtDiaPesquisar.TextMaskFormat = MaskFormat.IncludePromptAndLiterals
             ' Mono does not implement MaskedTextBox.ValidateText; IsDate reads the text as it would,
             ' and is False for an impossible day.

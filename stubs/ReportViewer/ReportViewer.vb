@@ -1,10 +1,12 @@
 ' A plain stand-in for the Microsoft.Reporting.WinForms ReportViewer control, which no package
 ' registry here serves. It does not render reports: RefreshReport checks the report definition
 ' (.rdlc) against the data sources and parameters given, as the real viewer does, and shows the
-' parameters' values in a label and the data source's rows (the report's fields) in a grid.
+' parameters' values in a label and the data source's rows (the report's fields) in a grid, each
+' field with the Format that the layout gives it.
 ' It holds no ToolStrip, since frmRelatorio.customizeReportViewer indexes the items of every
 ' ToolStrip it finds.
 Imports System.Xml
+Imports System.Text.RegularExpressions
 Imports System.Collections.Generic
 Imports System.Collections.ObjectModel
 
@@ -104,6 +106,17 @@ Namespace Global.Microsoft.Reporting.WinForms
                 dataSets(ds.GetAttribute("Name")) = fields
             Next
 
+            ' The Format that the layout's textboxes give the fields they show (=Fields!Name.Value).
+            Dim formats As New Dictionary(Of String, String)
+            For Each tb As XmlElement In doc.GetElementsByTagName("Textbox")
+                For Each v As XmlElement In Elements(tb, "Paragraphs", "Paragraph", "TextRuns", "TextRun", "Value")
+                    Dim m As Match = Regex.Match(v.InnerText.Trim(), "^=Fields!(\w+)\.Value$")
+                    For Each fmt As XmlElement In Elements(tb, "Style", "Format")
+                        If m.Success Then formats(m.Groups(1).Value) = fmt.InnerText.Trim()
+                    Next
+                Next
+            Next
+
             For Each p As ReportParameter In rep.Params
                 If Not declared.Contains(p.Name) Then
                     Throw New InvalidOperationException("An attempt was made to set a report parameter '" & p.Name & "' that is not defined in the report '" & rep.ReportPath & "'.")
@@ -138,7 +151,8 @@ Namespace Global.Microsoft.Reporting.WinForms
                     If Not table.Columns.Contains(f.Value) Then
                         Throw New InvalidOperationException("The field '" & f.Key & "' of the DataSet '" & src.Name & "' names the column '" & f.Value & "', which is not in the data source's table.")
                     End If
-                    grid.Columns.Add(src.Name & "." & f.Key, f.Key)
+                    Dim col As Integer = grid.Columns.Add(src.Name & "." & f.Key, f.Key)
+                    If formats.ContainsKey(f.Key) Then grid.Columns(col).DefaultCellStyle.Format = formats(f.Key)
                 Next
                 For Each row As DataRow In table.Rows
                     Dim values As New List(Of Object)
