@@ -437,8 +437,9 @@ Module Module1
         Dim checkTheCPF, checkTheCPFManes As String
 
         checkTheCPF = Convert.ToString(digitoVer) & Convert.ToString(digitoCalc)
-        checkTheCPFManes = cpf.Substring(cpf.Length - 2, 2)
-        If Not (checkTheCPF = checkTheCPFManes) Then
+        ' Right não falha num número curto, que é recusado como um errado.
+        checkTheCPFManes = Right(cpf, 2)
+        If cpf.Length <> 11 OrElse Not (checkTheCPF = checkTheCPFManes) Then
             MsgBox("CPF inválido.", MsgBoxStyle.Critical Or _
                         MsgBoxStyle.OkOnly, "CPF incorreto...")
             Return False

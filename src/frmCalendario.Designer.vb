@@ -29,6 +29,7 @@ Partial Class frmCalendario
         '
         'calendario
         '
+        Me.calendario.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.calendario.Location = New System.Drawing.Point(18, 12)
         Me.calendario.Name = "calendario"
         Me.calendario.TabIndex = 0

@@ -114,6 +114,8 @@ Partial Public Class frmMain
                 Call PosicionaPanel("cadastro")
             End If
         End If
+        ' A grade do movimento ocupa o pnlUp, ao lado de picConta.
+        dGridViewMovimento.Size = New Drawing.Size(pnlUp.ClientSize.Width - picConta.Width, pnlUp.ClientSize.Height)
 
     End Sub
     Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -269,9 +271,16 @@ Partial Public Class frmMain
     Private Sub cmbNome_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles cmbNome.MouseDown
         cmbNomeMouseDown = True
     End Sub
+    Private Sub cmbNome_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbNome.SelectionChangeCommitted
+        ' Sob o Mono, o clique na lista não gera MouseDown e o índice já mudou: a escolha do
+        ' usuário carrega o cliente aqui, e o SelectedIndexChanged que vier depois não a repete.
+        cmbNomeMouseDown = True
+        cmbNome_SelectedIndexChanged(sender, e)
+    End Sub
     Private Sub cmbNome_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbNome.SelectedIndexChanged
         ' Index changes made from code are ignored; only a selection that follows a mouse press on
-        ' cmbNome loads a client.
+        ' cmbNome, the user's choice in the list (SelectionChangeCommitted) or a client just saved
+        ' loads a client.
         If Not cmbNomeMouseDown Then
             Exit Sub
         End If
@@ -342,12 +351,14 @@ Partial Public Class frmMain
         nonNumberEntered = False
         Select Case e.KeyCode
             Case Keys.Enter           'confirmando data...
+                ' Sob o Mono, a MaskedTextBox não gera KeyPress: o trabalho do Enter em
+                ' txtDia_KeyPress é feito aqui, e SuppressKeyPress evita repeti-lo no Windows.
+                e.SuppressKeyPress = True
+                txtDia_KeyPress(sender, New KeyPressEventArgs(ChrW(13)))
                 Exit Sub
-            Case Keys.Back
-                Exit Sub
-            Case Keys.D0 To Keys.D9     ' numeros...
-                Exit Sub
-            Case Keys.NumPad0 To Keys.NumPad9
+            Case Keys.Back, Keys.D0 To Keys.D9, Keys.NumPad0 To Keys.NumPad9     ' numeros...
+                ' Pela mesma razão, digitar o aniversário modifica o cadastro já aqui.
+                If sender Is txtAniversario Then cadastroEditado = True
                 Exit Sub
             Case Keys.Tab
                 Exit Sub

@@ -230,6 +230,7 @@ Partial Public Class frmMain
             cmbNome.Items.Add(dSetNewMovimento.Tables(0).Rows(i).Item(1))
             'comparando CODcliente para manter cliente no campo
             If CInt(dSetNewMovimento.Tables(0).Rows(i).Item(0)) = codCliente Then
+                cmbNomeMouseDown = True     'carrega o cliente salvo, como escolhido na lista
                 Me.cmbNome.SelectedIndex = i
                 Me.cmbNome.SelectedItem = Me.DisplayRectangle
                 ' Runs the btnNovoM click handler for the matched row while clienteRecemIncluido
@@ -439,7 +440,6 @@ Partial Public Class frmMain
 
         MsgBox("Sucesso ao incluir Cadastro.", MsgBoxStyle.Information, "Cadastro Incluído...")
         cadastroEditado = False
-        novoCadastro = False
         Return True
 
     End Function

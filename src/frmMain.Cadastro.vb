@@ -36,6 +36,7 @@ Partial Public Class frmMain
                     End If
                     txtCpf.TextMaskFormat = MaskFormat.IncludePromptAndLiterals
                 End If
+                e.SuppressKeyPress = True   'cmbUF_KeyPress não repete o Enter no Windows
                 EnterKey(e.KeyValue)
             Case Keys.Delete, Keys.Back, Keys.D0 To Keys.D9, Keys.NumPad0 To Keys.NumPad9
                 ' Delete não gera KeyPress; e, sob o Mono, um campo com máscara (txtCep, txtCpf)
@@ -57,6 +58,16 @@ Partial Public Class frmMain
         If Not cmbNomeClique Then
             cadastroEditado = True
         End If
+    End Sub
+
+    Private Sub cmbUF_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles cmbUF.KeyPress
+        ' Sob o Mono, o cmbUF (AutoComplete) não gera KeyDown para o Enter, só este KeyPress.
+        If e.KeyChar = ChrW(13) Then EnterKey(13)
+    End Sub
+
+    Private Sub rdCPF_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdCPF.CheckedChanged
+        ' txtCpf recebe o CPF (11 dígitos) ou o CNPJ (14 dígitos), com a máscara do documento escolhido.
+        txtCpf.Mask = If(rdCPF.Checked, "000,000,000-00", "00,000,000/0000-00")
     End Sub
 
     Private Sub txtAnotar_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtAnotar.KeyPress
@@ -111,7 +122,6 @@ Partial Public Class frmMain
             myConexao.Close()
         End Try
         NewMovimentoDoCliente(intCodCliente)
-        LimiteDisponivel()
     End Sub
 
 End Class

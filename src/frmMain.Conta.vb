@@ -59,8 +59,6 @@ Partial Public Class frmMain
             Exit Sub
         End If
         Call NewMovimentoDoCliente(intCodCliente)
-        Call LimiteDisponivel()
-        btnNovoM.PerformClick()
     End Sub
 
     ''' <summary>
@@ -240,7 +238,7 @@ Partial Public Class frmMain
         pnlCalendario.Visible = False
     End Sub
 
-    Private Sub calendario_DateChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DateRangeEventArgs) Handles calendario.DateChanged
+    Private Sub calendario_DateChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DateRangeEventArgs) Handles calendario.DateChanged, calendario.DateSelected
         If getDia = 2 Then
             txtDiaP.Text = Format(e.End, "dd/MM/yyyy")
         Else
@@ -355,7 +353,6 @@ Partial Public Class frmMain
         If Not GravarMovimento(True, Today, Trim(txtHistoricoP.Text), 0, valor, DBNull.Value) Then Exit Sub
         Call ExcluirPrevisao()
         Call NewMovimentoDoCliente(intCodCliente)
-        Call LimiteDisponivel()
         Call PrevisaoPagamento(intCodCliente)
         btnNovoP.PerformClick()
     End Sub

@@ -236,6 +236,10 @@ Partial Public Class frmMain
         lblTotalVenda.Text = Format(totalVenda, "###,###,##0.00")
         lblTotalPagamento.Text = Format(totalPagamento, "###,###,##0.00")
         txtSaldo.Text = Format(dblSaldo, "###,###,##0.00")
+        ' O crédito disponível segue o saldo. O Fill acima pode ter posto a primeira linha no
+        ' editor (SelectionChanged): ele volta a ser um movimento novo.
+        Call LimiteDisponivel()
+        btnNovoM.PerformClick()
     End Sub
 
     Public Sub LimiteDisponivel()

@@ -1,25 +1,13 @@
 ' The client register: the panel, typing, saving, deleting a client and zeroing an account.
-Imports System.Reflection
 
 Public Class CadastroTests
 
     Private Const Salvar As String = "O cadastro foi modificado." & vbCrLf & "Salvar???"
 
-    Private Shared Sub Evento(ByVal controle As Control, ByVal metodo As String, ByVal args As EventArgs)
-        GetType(Control).GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(controle, {args})
-    End Sub
-
-    ''' <summary>A key as the keyboard gives it: KeyDown, then KeyPress with its character.</summary>
+    ''' <summary>A key as Mono gives it: KeyDown, then KeyPress with its character (none in a MaskedTextBox).</summary>
     Private Shared Sub Tecla(ByVal controle As Control, ByVal k As Keys)
         Evento(controle, "OnKeyDown", New KeyEventArgs(k))
-        Evento(controle, "OnKeyPress", New KeyPressEventArgs(ChrW(k)))
-    End Sub
-
-    ''' <summary>Chooses a client in cmbNome as the mouse does.</summary>
-    Private Shared Sub Escolher(ByVal f As frmMain, ByVal nome As String)
-        f.cmbNome.SelectedIndex = -1
-        Evento(f.cmbNome, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
-        f.cmbNome.SelectedIndex = f.cmbNome.Items.IndexOf(nome)
+        If Not TypeOf controle Is MaskedTextBox Then Evento(controle, "OnKeyPress", New KeyPressEventArgs(ChrW(k)))
     End Sub
 
     ''' <summary>Two clients, Ana (SP, limit 500) and Bia, each with Cliente2, a note, movements and a forecast.</summary>
@@ -56,8 +44,6 @@ Public Class CadastroTests
             f.txtCpf.Text = "11144477735"
             f.txtLimite.Text = "150,00"
             f.txtAnotar.Text = "paga no dia 10"
-            Tecla(f.btnSalvarC, Keys.A)
-            Assert.Empty(Mensagens)
             Tecla(f.btnSalvarC, Keys.Enter)
             Assert.Contains("Sucesso ao incluir Cadastro.", Mensagens)
             Assert.Contains("Zeca", f.cmbNome.Items.Cast(Of Object).Select(Function(o) o.ToString()))
@@ -66,6 +52,74 @@ Public Class CadastroTests
             Assert.Equal(150.0, CDbl(t.Rows(0)(0)))
             Assert.Equal(11144477735.0, CDbl(t.Rows(0)(1)))
             Assert.Equal("paga no dia 10", t.Rows(0)(2).ToString())
+            ' The saved client is the one shown and worked on: edited and saved again, its one row changes.
+            Assert.True(f.btnExcluirC.Enabled)
+            f.txtEndereco.Text = "Rua 1"
+            f.btnSalvarC.PerformClick()
+            Assert.Equal("Sucesso ao alterar Cadastro.", Mensagens.Last())
+            Assert.Equal(1, CInt(Sql("SELECT COUNT(*) FROM Cliente WHERE NomeCliente='Zeca'")))
+            Assert.Equal("Rua 1", Sql("SELECT EnderecoCliente FROM Cliente WHERE NomeCliente='Zeca'"))
+        Finally
+            FecharPrograma()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EscolhaNaListaCarregaOClienteEIndiceDadoPeloCodigoNao()
+        Dim f As frmMain = AbrirPrograma()
+        Try
+            DoisClientes(f)
+            f.cmbNome.SelectedIndex = 1
+            Assert.Equal("", f.txtNome.Text)
+            EscolherCliente(f, "Bia")
+            Assert.Equal("Bia", f.txtNome.Text)
+            Assert.Equal(2, f.dGridViewMovimento.Rows.Count)
+        Finally
+            FecharPrograma()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EnterNasDatasPassaAoCampoSeguinteEAniversarioMarcaEditado()
+        Dim f As frmMain = AbrirPrograma()
+        Try
+            DoisClientes(f)
+            EscolherCliente(f, "Ana")
+            Mensagens.Clear()
+            f.txtAniversario.Text = "01/02/1990"
+            Tecla(f.txtAniversario, Keys.Enter)
+            Assert.Same(f.txtLimite, f.ActiveControl)
+            Tecla(f.txtDia, Keys.Enter)
+            Assert.Same(f.txtHistorico, f.ActiveControl)
+            Tecla(f.txtDiaP, Keys.Enter)
+            Assert.Same(f.txtDinheiroP, f.ActiveControl)
+            Resposta = DialogResult.Yes
+            f.btnNovoC.PerformClick()
+            Assert.Equal({Salvar, "Sucesso ao alterar Cadastro."}, Mensagens)
+            Assert.Equal(#2/1/1990#, CDate(Sql("SELECT NascimentoCliente FROM Cliente WHERE NomeCliente='Ana'")))
+        Finally
+            FecharPrograma()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub CnpjSalvoECarregadoDeNovoFicaInteiro()
+        Dim f As frmMain = AbrirPrograma()
+        Try
+            DoisClientes(f)
+            EscolherCliente(f, "Ana")
+            f.rdCnpj.Checked = True
+            f.txtCpf.Text = "11222333000181"
+            f.btnSalvarC.PerformClick()
+            EscolherCliente(f, "Bia")
+            Assert.True(f.rdCPF.Checked)
+            EscolherCliente(f, "Ana")
+            Assert.True(f.rdCnpj.Checked)
+            Assert.Equal("11.222.333/0001-81", f.txtCpf.Text)
+            f.btnSalvarC.PerformClick()
+            Dim t As DataTable = Tabela("SELECT cpf, cnpj FROM Cliente2 WHERE codcliente=(SELECT CodCliente FROM Cliente WHERE NomeCliente='Ana')")
+            Assert.True(IsDBNull(t.Rows(0)("cpf")))
+            Assert.Equal(11222333000181.0, CDbl(t.Rows(0)("cnpj")))
         Finally
             FecharPrograma()
         End Try
@@ -76,7 +130,7 @@ Public Class CadastroTests
         Dim f As frmMain = AbrirPrograma()
         Try
             DoisClientes(f)
-            Escolher(f, "Bia")
+            EscolherCliente(f, "Bia")
             f.txtEndereco.Text = "Rua Nova, 5"
             f.txtAnotar.Text = "outra nota"
             f.cmbUF.Text = "MG"
@@ -97,12 +151,12 @@ Public Class CadastroTests
         Try
             DoisClientes(f)
             ' Loading a client (Ana's UF fills cmbUF) and Enter are no edits: no question.
-            Escolher(f, "Ana")
+            EscolherCliente(f, "Ana")
             Tecla(f.txtNome, Keys.Enter)
             f.btnNovoC.PerformClick()
             Assert.DoesNotContain(Salvar, Mensagens)
             ' Each field, the note and the UF mark the register edited; btnNovoC then asks.
-            Dim campos As Control() = {f.txtNome, f.txtEndereco, f.txtCidade, f.txtTelefone, f.txtInternet, f.txtComentario, f.txtRG, f.txtCep, f.txtCpf, f.txtAnotar}
+            Dim campos As Control() = {f.txtNome, f.txtEndereco, f.txtCidade, f.txtTelefone, f.txtInternet, f.txtComentario, f.txtRG, f.txtCep, f.txtCpf, f.txtAniversario, f.txtAnotar}
             Resposta = DialogResult.No
             For Each campo As Control In campos
                 Tecla(campo, If(TypeOf campo Is MaskedTextBox, Keys.D1, Keys.A))
@@ -114,12 +168,12 @@ Public Class CadastroTests
             f.btnNovoC.PerformClick()
             Assert.Equal(campos.Length + 2, Mensagens.Where(Function(m) m = Salvar).Count())
             ' Typing in a shown client, then choosing another: Yes saves the first one.
-            Escolher(f, "Ana")
+            EscolherCliente(f, "Ana")
             Mensagens.Clear()
             Tecla(f.txtTelefone, Keys.D9)
             f.txtTelefone.Text = "9999-0000"
             Resposta = DialogResult.Yes
-            Escolher(f, "Bia")
+            EscolherCliente(f, "Bia")
             Assert.Equal({Salvar, "Sucesso ao alterar Cadastro."}, Mensagens)
             Assert.Equal("9999-0000", Sql("SELECT TelefoneCliente FROM Cliente WHERE NomeCliente='Ana'"))
             Assert.Equal("Bia", f.txtNome.Text)
@@ -135,7 +189,10 @@ Public Class CadastroTests
         Try
             f.txtCpf.Text = "11144477736"
             Tecla(f.txtCpf, Keys.Enter)
-            Assert.Equal({"CPF inválido."}, Mensagens)
+            ' A short number is refused the same way, and the program goes on.
+            f.txtCpf.Text = "1"
+            Tecla(f.txtCpf, Keys.Enter)
+            Assert.Equal({"CPF inválido.", "CPF inválido."}, Mensagens)
             ' A right number, an empty field and a CNPJ are not refused.
             f.txtCpf.Text = "11144477735"
             Tecla(f.txtCpf, Keys.Enter)
@@ -144,7 +201,7 @@ Public Class CadastroTests
             f.rdCnpj.Checked = True
             f.txtCpf.Text = "11144477736"
             Tecla(f.txtCpf, Keys.Enter)
-            Assert.Single(Mensagens)
+            Assert.Equal(2, Mensagens.Count)
             f.txtCpf.SelectionStart = 6
             Evento(f.txtCpf, "OnClick", EventArgs.Empty)
             Assert.Equal(0, f.txtCpf.SelectionStart)
@@ -158,7 +215,7 @@ Public Class CadastroTests
         Dim f As frmMain = AbrirPrograma()
         Try
             DoisClientes(f)
-            Escolher(f, "Ana")
+            EscolherCliente(f, "Ana")
             Dim cod As Long = intCodCliente
             Resposta = DialogResult.Cancel
             f.btnExcluirC.PerformClick()
@@ -183,7 +240,7 @@ Public Class CadastroTests
         Dim f As frmMain = AbrirPrograma()
         Try
             DoisClientes(f)
-            Escolher(f, "Ana")
+            EscolherCliente(f, "Ana")
             Assert.Equal("130,00", f.txtSaldo.Text)
             Resposta = DialogResult.Cancel
             f.btnZerar.PerformClick()

@@ -1,12 +1,6 @@
 ' The current account panel: movements, items, forecast payments.
-Imports System.Reflection
 
 Public Class ContaTests
-
-    ''' <summary>Raises a protected On* event method of a control, as the user's mouse or key would.</summary>
-    Private Shared Sub Evento(ByVal c As Control, ByVal metodo As String, ByVal args As EventArgs)
-        GetType(Control).GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {args})
-    End Sub
 
     ''' <summary>Adds a client with its credit limit to the database and to cmbNome.</summary>
     Private Shared Function NovoCliente(ByVal f As frmMain, ByVal nome As String, Optional ByVal limite As Double = 0) As Double
@@ -16,12 +10,6 @@ Public Class ContaTests
         f.RecarregarClientes()
         Return cod
     End Function
-
-    ''' <summary>Chooses a client in cmbNome with the mouse.</summary>
-    Private Shared Sub EscolherCliente(ByVal f As frmMain, ByVal nome As String)
-        Evento(f.cmbNome, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
-        f.cmbNome.SelectedIndex = f.cmbNome.Items.IndexOf(nome)
-    End Sub
 
     ''' <summary>A key typed in a control: KeyDown, then KeyPress; True when KeyPress swallowed it.</summary>
     Private Shared Function Tecla(ByVal c As Control, ByVal codigo As Keys, ByVal car As Char) As Boolean
@@ -39,6 +27,8 @@ Public Class ContaTests
             Dim cod As Double = NovoCliente(f, "Ana", 500.5)
             EscolherCliente(f, "Ana")
             f.mnuConta.PerformClick()
+            ' The window is laid out: the movement grid fills its panel beside picConta.
+            Assert.Equal(New Drawing.Size(f.pnlUp.ClientSize.Width - f.picConta.Width, f.pnlUp.ClientSize.Height), f.dGridViewMovimento.Size)
             f.txtHistorico.Text = "Camisa"
             f.txtDinheiro.Text = "120,50"
             f.btnSalvarM.PerformClick()
@@ -106,6 +96,8 @@ Public Class ContaTests
             f.btnExcluirM.PerformClick()
             Assert.Equal(0, CInt(Sql("SELECT COUNT(*) FROM NewMovimento WHERE Historico='Arroz'")))
             Assert.Equal(1, CInt(Sql("SELECT COUNT(*) FROM NewMovimento")))
+            ' The available credit follows the balance: limit 0 less -4,00.
+            Assert.Equal("4,00", f.lblDisponivel.Text)
         Finally
             FecharPrograma()
         End Try
@@ -180,6 +172,9 @@ Public Class ContaTests
             ' The calendar beside the date field fills it.
             Evento(f.picP, "OnClick", EventArgs.Empty)
             Assert.True(f.pnlCalendario.Visible)
+            ' A click on the day already selected fills the field too.
+            Evento(f.calendario, "OnDateSelected", New DateRangeEventArgs(f.calendario.SelectionStart, f.calendario.SelectionStart))
+            Assert.Equal(Format(f.calendario.SelectionStart, "dd/MM/yyyy"), f.txtDiaP.Text)
             f.calendario.SetDate(futuro)
             Evento(f.picFecharCalendario, "OnClick", EventArgs.Empty)
             Assert.False(f.pnlCalendario.Visible)
@@ -213,6 +208,12 @@ Public Class ContaTests
             Assert.Equal("180,00", f.lblDisponivel.Text)
             Assert.Equal(1, f.dGridPagamento.Rows.Count)
             Assert.False(f.btnEfetivar.Enabled)
+            ' The editor is ready for a new movement: a sale saved next is a row of its own.
+            f.txtHistorico.Text = "Camisa"
+            f.txtDinheiro.Text = "5,00"
+            f.btnSalvarM.PerformClick()
+            Assert.Equal(80.0, CDbl(Sql("SELECT Pagamento FROM NewMovimento WHERE Historico='Promessa'")))
+            Assert.Equal(2, CInt(Sql("SELECT COUNT(*) FROM NewMovimento")))
 
             f.dGridPagamento.CurrentCell = f.dGridPagamento.Rows(0).Cells(2)
             Resposta = DialogResult.Cancel

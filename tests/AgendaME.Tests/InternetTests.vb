@@ -2,7 +2,6 @@
 ' started here on a free loopback port with one account: user 12, login "loja", password "segredo".
 Imports System.Net
 Imports System.Net.Sockets
-Imports System.Reflection
 
 Public Class InternetTests
     Implements IDisposable
@@ -48,11 +47,6 @@ Public Class InternetTests
     ' access.dll as frmAcesso writes it: site,codigo,senha,login in hex.
     Private Sub GravarAcesso(ByVal codigo As String, ByVal senha As String)
         File.WriteAllText(Path.Combine(Pasta, "access.dll"), CodificarStringHex(site & "," & codigo & "," & senha & ",loja") & vbCrLf)
-    End Sub
-
-    Private Sub SelecionarCliente(ByVal f As frmMain, ByVal indice As Integer)
-        f.cmbNome.GetType().GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.cmbNome, {New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
-        f.cmbNome.SelectedIndex = indice
     End Sub
 
     Private Function AbrirUsuario(ByVal f As frmMain) As frmUsuario
@@ -131,7 +125,7 @@ Public Class InternetTests
             Sql("UPDATE NewMovimento SET Historico='Leite' WHERE CodCliente=1")
             Sql("DELETE * FROM previsao")
             Sql("INSERT INTO NewMovimento (CodCliente, DiaMovimento, Historico, Compra, Pagamento) VALUES (2, #04/03/2024#, 'Café', 3, 0)")
-            SelecionarCliente(f, 0)
+            EscolherCliente(f, "Ana")
             f.mnuNetCliente.PerformClick()
             Assert.Equal("Upload realizado com sucesso.", Mensagens.Last())
             Dim u As frmUsuario = AbrirUsuario(f)
@@ -170,7 +164,7 @@ Public Class InternetTests
             Dim u As frmUsuario = AbrirUsuario(f)
             Assert.Null(Listar(u, 0))
             Assert.StartsWith("Fazer UPLOAD do movimento", Mensagens.Last())
-            SelecionarCliente(f, 1)
+            EscolherCliente(f, "Bruno")
             f.mnuNetCliente.PerformClick()
             Assert.Null(Listar(u, 0))
             Assert.StartsWith("Não há movimento, na Internet, para o usuário selecionado.", Mensagens.Last())

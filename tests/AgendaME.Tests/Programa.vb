@@ -110,6 +110,20 @@ Public Module Programa
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Chooses a client with a click in cmbNome's list, raising what Mono raises: the index changes,
+    ''' then SelectionChangeCommitted; no MouseDown.
+    ''' </summary>
+    Public Sub EscolherCliente(ByVal f As frmMain, ByVal nome As String)
+        f.cmbNome.SelectedIndex = f.cmbNome.Items.IndexOf(nome)
+        Evento(f.cmbNome, "OnSelectionChangeCommitted", EventArgs.Empty)
+    End Sub
+
+    ''' <summary>Raises a protected On* event method of a control, as the user's mouse or key would.</summary>
+    Public Sub Evento(ByVal controle As Control, ByVal metodo As String, ByVal args As EventArgs)
+        controle.GetType().GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(controle, {args})
+    End Sub
+
     ''' <summary>Runs one statement on the program's database.</summary>
     Public Function Sql(ByVal comando As String, ParamArray valores() As Object) As Object
         Dim cmd As Object = Novo("OleDbCommand", comando, myConexao)

@@ -1,12 +1,12 @@
 ' Reports: the chooser that tstRelatorio and tstVendas open, the rows each report's query gives
 ' and the layout frmRelatorio loads for it.
-Imports System.Reflection
 
 Public Class RelatorioTests
 
     Private selecionado As Integer
     Private linhasGrade As Integer
     Private parametros As String
+    Private primeiraLinha As String
 
     ' Clicks botao (tstRelatorio by default); in the chooser picks report indice (0: leaves the
     ' selection) and the period, clicks Abrir, and reads the viewer of the frmRelatorio shown.
@@ -23,7 +23,10 @@ Public Class RelatorioTests
                                  End With
                              Else
                                  Dim rpv As Control = CType(d, frmRelatorio).rpvClientesSaldos
-                                 linhasGrade = rpv.Controls.OfType(Of DataGridView)().Single().Rows.Count
+                                 Dim grade As DataGridView = rpv.Controls.OfType(Of DataGridView)().Single()
+                                 linhasGrade = grade.Rows.Count
+                                 ' The first row as the viewer shows it, each field in its layout's Format.
+                                 If linhasGrade > 0 Then primeiraLinha = String.Join(";", grade.Rows(0).Cells.Cast(Of DataGridViewCell).Select(Function(c) c.FormattedValue))
                                  parametros = rpv.Controls.OfType(Of Label)().Single().Text
                                  d.Close()
                              End If
@@ -82,9 +85,7 @@ Public Class RelatorioTests
         Try
             Dados(f)
             Mensagens.Clear()
-            f.cmbNome.GetType().GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.cmbNome,
-                {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
-            f.cmbNome.SelectedIndex = 0
+            EscolherCliente(f, "Ana")
             Dim ontem As String = Format(Today.AddDays(-1), "dd/MM/yyyy")
             Dim esperado As New Dictionary(Of Byte, String()) From {
                 {1, {"10/01/2024;Arroz;100;", "20/01/2024;Pagamento;;30", "05/02/2024;Arroz;50;"}},
@@ -102,6 +103,8 @@ Public Class RelatorioTests
                 Assert.Equal(relatorio.Value, Linhas())
                 Assert.Equal(relatorio.Value.Length, linhasGrade)
             Next
+            Abrir(f, 3)
+            Assert.Equal("Ana;150,00;30,00;120,00;20/01/2024", primeiraLinha)
             Abrir(f, 1)
             Assert.Contains("parNome: Ana", parametros)
             Abrir(f, 111)
