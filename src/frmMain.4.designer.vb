@@ -2017,6 +2017,7 @@ Partial Class frmMain
         'frmMain
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.AutoScroll = True
         Me.ClientSize = New System.Drawing.Size(975, 674)
         Me.Controls.Add(Me.ToolStrip1)

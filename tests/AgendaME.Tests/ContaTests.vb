@@ -307,4 +307,26 @@ Public Class ContaTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub JanelaCabeNaTelaETotaisAoLadoDasLegendas()
+        PrepararPasta()
+        Dim cabe As Boolean
+        Dim totais As New List(Of String)
+        Executar(Sub(f)
+                     cabe = f.ClientRectangle.Contains(f.pnlMain.Bounds)
+                     Using g As Drawing.Graphics = f.pnlTotal.CreateGraphics()
+                         For Each par As Label() In {({f.lblTotalVenda, f.Label28}), ({f.lblTotalPagamento, f.Label29}), ({f.txtSaldo, f.Label19})}
+                             Dim valor As Label = par(0), legenda As Label = par(1)
+                             ' The value starts where its caption's text ends, and covers no other label.
+                             Dim fimLegenda As Single = legenda.Left + g.MeasureString(legenda.Text, legenda.Font).Width
+                             Dim sobre As IEnumerable(Of String) = From c As Control In f.pnlTotal.Controls
+                                                                   Where c IsNot valor AndAlso c IsNot legenda AndAlso c.Bounds.IntersectsWith(valor.Bounds) Select c.Name
+                             totais.Add(valor.Name & (valor.Left >= fimLegenda) & String.Join(",", sobre))
+                         Next
+                     End Using
+                 End Sub)
+        Assert.True(cabe)
+        Assert.Equal({"lblTotalVendaTrue", "lblTotalPagamentoTrue", "txtSaldoTrue"}, totais)
+    End Sub
+
 End Class
