@@ -476,7 +476,7 @@ Module Module1
 
         'definindo os parametros 
         comandoSql.Parameters.Add("parNomeItem", OleDbType.VarChar, 45).Value = nome
-        comandoSql.Parameters.Add("parValorItem", OleDbType.Double).Value = CSng(valor)
+        comandoSql.Parameters.Add("parValorItem", OleDbType.Double).Value = CDbl(valor)
 
         Try
             myConexao.Open()

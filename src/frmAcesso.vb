@@ -148,6 +148,12 @@ Public Class frmAcesso
 
         strSite = Trim(txtSite.Text)
 
+        If strSite.Contains(",") Then
+            MsgBox("Vírgula não é aceita no site.", vbInformation, "Site inválido...")
+            txtSite.Focus()
+            Exit Sub
+        End If
+
         If (strSite = String.Empty) Then
             strSite = "http://www.provedor.example/fiado"
         End If
@@ -160,9 +166,9 @@ Public Class frmAcesso
         nomearq = caminho & "\access.dll"
 
 
-        arq = New System.IO.FileStream(nomearq, System.IO.FileMode.Create, System.IO.FileAccess.Write)
-        info = New StreamWriter(arq)
         Try
+            arq = New System.IO.FileStream(nomearq, System.IO.FileMode.Create, System.IO.FileAccess.Write)
+            info = New StreamWriter(arq)
             info.WriteLine(strTexto)
             info.Close()
 
@@ -173,7 +179,7 @@ Public Class frmAcesso
             Return
         Finally
 
-            info.Close()
+            If info IsNot Nothing Then info.Close()
         End Try
 
         MsgBox("Seus dados de acesso à Internet foram gravados com Sucesso!.", _

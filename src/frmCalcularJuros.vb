@@ -186,7 +186,11 @@ Public Class frmCalcularJuros
     End Sub
 
     Private Sub btnOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOk.Click
-        ' If Calcular was never pressed, this writes back 0,00.
+        ' Calculates again from the current fields, so a changed field or a missed Calcular gives
+        ' no stale result; a refused calculation keeps the dialog open and the amount unchanged.
+        txtValorF.Text = "0,00"
+        btnCalcular_Click(sender, e)
+        If txtValorF.Text = "0,00" Then Exit Sub
         frmMain.txtDinheiro.Text = txtValorF.Text
 
         frmMain.txtDinheiro.SelectAll()

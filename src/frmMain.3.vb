@@ -295,6 +295,8 @@ Partial Public Class frmMain
                 ElseIf intCodCliente <> 0 Then
                     salvou = SalvarCadastroModificado()
                 End If
+                ' Not saved: the edited register stays on screen, still marked edited.
+                If Not salvou Then cmbNomeMouseDown = False : Exit Sub
                 cadastroEditado = False
             ElseIf result = MsgBoxResult.No Then
                 cadastroEditado = False
@@ -639,6 +641,7 @@ Partial Public Class frmMain
                 ElseIf intCodCliente <> 0 Then
                     salvou = SalvarCadastroModificado()
                 End If
+                If Not salvou Then Exit Sub
                 cadastroEditado = False
             ElseIf result = MsgBoxResult.No Then
                 cadastroEditado = False

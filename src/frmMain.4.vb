@@ -248,7 +248,7 @@ Partial Public Class frmMain
     End Sub
     ''' <summary>
     ''' Inserts the Cliente row, then the Cliente2 row and the optional anotar row under the code
-    ''' from GetNewCliente. Returns False only when the first insert fails.
+    ''' from GetNewCliente. Returns False when any of the inserts fails.
     ''' </summary>
     Public Function SalvarNovoCadastro() As Boolean
 
@@ -294,6 +294,7 @@ Partial Public Class frmMain
             ' DateValue parses with the current culture and needs the separators, so the literals
             ' go back in before reading the text.
             txtAniversario.TextMaskFormat = MaskFormat.IncludePromptAndLiterals
+            If Not ValidaDia(txtAniversario) Then Return False
             Dim ANIVERSARIO As Date
             ANIVERSARIO = DateValue(txtAniversario.Text)
             cmmdInsert1.Parameters.Add("parNascimentoCliente", OleDbType.Date).Value() = Format(ANIVERSARIO, "dd/MM/yyyy")
@@ -400,7 +401,8 @@ Partial Public Class frmMain
             numLin2 = cmmdInsert2.ExecuteNonQuery()
 
         Catch ex As Exception
-
+            MsgBox("ERRO ao acessar o banco de dados." & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ERRO no banco de dados...")
+            Return False
         Finally
             myConexao.Close()
             Cursor.Current = Cursors.Default
@@ -429,7 +431,8 @@ Partial Public Class frmMain
                 numLin3 = cmmdInsert3.ExecuteNonQuery()
 
             Catch ex As Exception
-
+                MsgBox("ERRO ao acessar o banco de dados." & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ERRO no banco de dados...")
+                Return False
             Finally
                 myConexao.Close()
                 Cursor.Current = Cursors.Default

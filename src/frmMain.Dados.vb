@@ -338,6 +338,7 @@ Partial Public Class frmMain
             cmmdUpdate1.Parameters.Add("parNascimentoCliente", OleDbType.Date).Value = DBNull.Value
         Else
             txtAniversario.TextMaskFormat = MaskFormat.IncludePromptAndLiterals
+            If Not ValidaDia(txtAniversario) Then Return False
             cmmdUpdate1.Parameters.Add("parNascimentoCliente", OleDbType.Date).Value = _
                 Format(DateValue(txtAniversario.Text), "dd/MM/yyyy")
         End If

@@ -238,11 +238,11 @@ Public Class frmSenhaMaster
         Dim appName = System.Windows.Forms.Application.StartupPath
         fName = appName & "\autor.dll"
         objFileInfo = New FileInfo(fName)
-        objFileStream = New FileStream(fName, FileMode.Create, FileAccess.Write) 'criar o arquivo para gravar senha
-        'Declare and create a StreamWriter object to write to the file
-        objStreamWriter = New StreamWriter(objFileStream)
-        'Add some text to the file (ie: Write a line of text)
         Try 'gravar a senha (já codificada antes da chamada desta rotina de gravação)
+            objFileStream = New FileStream(fName, FileMode.Create, FileAccess.Write) 'criar o arquivo para gravar senha
+            'Declare and create a StreamWriter object to write to the file
+            objStreamWriter = New StreamWriter(objFileStream)
+            'Add some text to the file (ie: Write a line of text)
             objStreamWriter.WriteLine(senha)
             '
             Return True
@@ -252,7 +252,7 @@ Public Class frmSenhaMaster
             Return False
         Finally
             'Close the file
-            objStreamWriter.Close()
+            If objStreamWriter IsNot Nothing Then objStreamWriter.Close()
         End Try
     End Function
 

@@ -477,13 +477,13 @@ Public Class frmUsuario
 
         Dim url As String
         url = Trim(txtSite.Text)
-        '   let's create a request
-        Dim objRequest As System.Net.WebRequest = System.Net.WebRequest.Create(url)
-        objRequest.Credentials = System.Net.CredentialCache.DefaultCredentials
         Dim objResponse As System.Net.HttpWebResponse
         Try
-            ' The implicit cast to HttpWebResponse sits inside the Try, so a non-HTTP address also
-            ' ends in this message.
+            '   let's create a request
+            Dim objRequest As System.Net.WebRequest = System.Net.WebRequest.Create(url)
+            objRequest.Credentials = System.Net.CredentialCache.DefaultCredentials
+            ' The request and the implicit cast to HttpWebResponse sit inside the Try, so an empty,
+            ' malformed or non-HTTP address also ends in this message.
             objResponse = objRequest.GetResponse
         Catch exErro As Exception
             MsgBox("Site ou conexão inexistente!", MsgBoxStyle.Information, "Site não localizado...")
@@ -524,7 +524,12 @@ Public Class frmUsuario
         'passa para DataSet com o método readxml
         'Mostra o conteudo do dataset no datagrid
         '-------------------------------------------------
-        doc.LoadXml(xmlStr)
+        Try
+            doc.LoadXml(xmlStr)
+        Catch ex As Exception
+            MsgBox("Resposta do site não reconhecida." & vbCrLf & strResultado, MsgBoxStyle.Information, "Site...")
+            Exit Sub
+        End Try
         ' The relative path resolves against the process's current directory, not necessarily the
         ' application folder. The file is overwritten on each listing and written as UTF-8,
         ' because the encoding is Nothing.

@@ -59,6 +59,13 @@ Public Class CadastroTests
             Assert.Equal("Sucesso ao alterar Cadastro.", Mensagens.Last())
             Assert.Equal(1, CInt(Sql("SELECT COUNT(*) FROM Cliente WHERE NomeCliente='Zeca'")))
             Assert.Equal("Rua 1", Sql("SELECT EnderecoCliente FROM Cliente WHERE NomeCliente='Zeca'"))
+            ' A new client whose limits (Cliente2) can't be stored is no success.
+            Sql("ALTER TABLE Cliente2 RENAME TO Cliente2x")
+            f.btnNovoC.PerformClick()
+            f.txtNome.Text = "Lia"
+            Mensagens.Clear()
+            f.btnSalvarC.PerformClick()
+            Assert.StartsWith("ERRO ao acessar o banco de dados.", Mensagens.Single())
         Finally
             FecharPrograma()
         End Try
@@ -177,6 +184,12 @@ Public Class CadastroTests
             Assert.Equal({Salvar, "Sucesso ao alterar Cadastro."}, Mensagens)
             Assert.Equal("9999-0000", Sql("SELECT TelefoneCliente FROM Cliente WHERE NomeCliente='Ana'"))
             Assert.Equal("Bia", f.txtNome.Text)
+            ' Yes with a wrong birthday: refused as Salvar refuses it.
+            Tecla(f.txtAniversario, Keys.D3)
+            f.txtAniversario.Text = "31/02/1990"
+            Mensagens.Clear()
+            EscolherCliente(f, "Ana")
+            Assert.Equal({Salvar, "Data não está no formato válido."}, Mensagens)
         Finally
             FecharPrograma()
         End Try

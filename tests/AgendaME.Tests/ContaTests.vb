@@ -281,7 +281,9 @@ Public Class ContaTests
                                  Dim j As frmCalcularJuros = CType(d, frmCalcularJuros)
                                  Try
                                      lido = j.txtTaxa.Text & "|" & j.txtValorI.Text & "|" & Tecla(j.txtValorI, Keys.A, "a"c)
-                                     j.btnCalcular.PerformClick()
+                                     ' OK calculates first: a refused calculation writes nothing back.
+                                     j.btnOk.PerformClick()
+                                     lido &= "|" & f.txtDinheiro.Text
                                      ' Dates picked in the calendar: the due date, then the start date.
                                      Evento(j.picF, "OnClick", EventArgs.Empty)
                                      j.calendario.SetDate(New Date(2024, 3, 16))
@@ -291,6 +293,8 @@ Public Class ContaTests
                                      j.calendario.SetDate(New Date(2024, 3, 1))
                                      lido &= "|" & j.txtDias.Text
                                      j.btnCalcular.PerformClick()
+                                     ' The principal changed after Calcular: OK gives the new result.
+                                     j.txtValorI.Text = "300,00"
                                      j.btnOk.PerformClick()
                                  Finally
                                      j.Close()
@@ -298,9 +302,9 @@ Public Class ContaTests
                                  Return True
                              End Function
             Evento(f.picJuros, "OnClick", EventArgs.Empty)
-            Assert.Equal("3,00|200,00|True|15", lido)
-            ' 200 + (3 / 3000 × 200) × 15 days
-            Assert.Equal("203,00", f.txtDinheiro.Text)
+            Assert.Equal("3,00|200,00|True|200,00|15", lido)
+            ' 300 + (3 / 3000 × 300) × 15 days
+            Assert.Equal("304,50", f.txtDinheiro.Text)
             Assert.Equal({"Uma das datas não foi aceita. Corrigir.", "Data inicial maior ou igual que a final. Corrigir."}, Mensagens)
         Finally
             FecharPrograma()

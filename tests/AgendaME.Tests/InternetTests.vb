@@ -86,10 +86,15 @@ Public Class InternetTests
             AoAbrirDialogo = Function(d)
                                  Dim a As frmAcesso = CType(d, frmAcesso)
                                  lido = a.txtSite.Text & "|" & a.txtCodigo.Text & "|" & a.txtSenha.Text & "|" & a.txtLogin.Text
+                                 ' OK while another program holds access.dll: the error is shown.
+                                 Using trava As New FileStream(Path.Combine(Pasta, "access.dll"), FileMode.Open, FileAccess.Read, FileShare.None)
+                                     a.btnOK.PerformClick()
+                                 End Using
                                  Return False
                              End Function
             f.mnuNetAcesso.PerformClick()
             Assert.Equal(site & "|12|segredo|loja", lido)
+            Assert.StartsWith("ERRO ao tentar gravar seus dados de acesso à Internet.", Mensagens(Mensagens.Count - 2))
             Assert.Equal("frmAcesso", Mensagens.Last())
         Finally
             FecharPrograma()
@@ -172,6 +177,13 @@ Public Class InternetTests
             u.cmbUsuario.SelectedIndex = 1
             Assert.Null(Listar(u, 0))
             Assert.StartsWith("Não há movimento disponível na Internet.", Mensagens.Last())
+            ' A site typed over in the box: empty, or a page that answers no account.
+            u.txtSite.Text = ""
+            u.btnListar.PerformClick()
+            Assert.Equal("Site ou conexão inexistente!", Mensagens.Last())
+            u.txtSite.Text = site & "outra.php"
+            u.btnListar.PerformClick()
+            Assert.StartsWith("Resposta do site não reconhecida.", Mensagens.Last())
         Finally
             Fechar()
         End Try

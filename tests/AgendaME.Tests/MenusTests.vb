@@ -221,8 +221,14 @@ Public Class MenusTests
                                  Dim m As frmSenhaMaster = CType(d, frmSenhaMaster)
                                  m.txtSenha.Text = "segredo1"
                                  m.btnOk.PerformClick()
+                                 If m.Visible Then m.btnCancelar.PerformClick()
                                  Return True
                              End Function
+            ' While another program holds autor.dll, the error is shown and the program goes on.
+            Using trava As New FileStream(Path.Combine(Pasta, "autor.dll"), FileMode.Open, FileAccess.Read, FileShare.None)
+                f.mnuSenha.PerformClick()
+            End Using
+            Assert.StartsWith("ERRO ao gravar a senha(GravarSenha).", Mensagens.Last())
             f.mnuSenha.PerformClick()
             Assert.Equal("Nova Senha gravada com sucesso!!", Mensagens.Last())
         Finally
