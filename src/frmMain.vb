@@ -7,6 +7,8 @@ Imports Microsoft.Reporting.WinForms
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
+#Region " Windows Form Designer generated code "
+
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
@@ -83,6 +85,8 @@ Partial Public Class frmMain
     Friend WithEvents MenuItem10 As System.Windows.Forms.MenuItem
     Friend WithEvents pnlUp As System.Windows.Forms.Panel
     Friend WithEvents pnlDown As System.Windows.Forms.Panel
+
+#End Region
 
     Private topMovimento As Integer
     Private topEntradaMovimento As Integer
