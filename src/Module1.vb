@@ -324,7 +324,6 @@ Module Module1
         'Simula a tecla TAB quando o usuário aperta ENTER
 
         If intTecla = 13 Then
-            Dim KeyAscii As Object = 0
             SendKeys.Send("{TAB}")
         End If
 
@@ -401,7 +400,7 @@ Module Module1
         ' Verifica a validade matemática de um CPF
 
         mskTexto.TextMaskFormat = MaskFormat.ExcludePromptAndLiterals
-        Dim cpf, imptsTRING As String
+        Dim cpf, strDigito As String
         cpf = Trim(mskTexto.Text)
         Dim i, j, soma, digitoVer, digitoCalc, impt As Integer
 
@@ -409,8 +408,8 @@ Module Module1
 
         For i = (cpf.Length - 3) To 0 Step -1
             Dim intTemp, multDig As Integer
-            imptsTRING = cpf.Substring(i, 1)
-            intTemp = Convert.ToInt32(imptsTRING)
+            strDigito = cpf.Substring(i, 1)
+            intTemp = Convert.ToInt32(strDigito)
             multDig = 0
             multDig = (intTemp * j)
             soma = soma + multDig
@@ -422,8 +421,8 @@ Module Module1
         soma = 0 : j = 9
 
         For i = (cpf.Length - 2) To 0 Step -1
-            imptsTRING = cpf.Substring(i, 1)
-            impt = Convert.ToInt32(imptsTRING)
+            strDigito = cpf.Substring(i, 1)
+            impt = Convert.ToInt32(strDigito)
             Dim multDig As Integer
             multDig = 0
             multDig = (impt * j)
@@ -434,12 +433,12 @@ Module Module1
         digitoCalc = soma Mod 11
         If digitoCalc > 9 Then digitoCalc = 0
 
-        Dim checkTheCPF, checkTheCPFManes As String
+        Dim digitosCalculados, digitosInformados As String
 
-        checkTheCPF = Convert.ToString(digitoVer) & Convert.ToString(digitoCalc)
+        digitosCalculados = Convert.ToString(digitoVer) & Convert.ToString(digitoCalc)
         ' Right não falha num número curto, que é recusado como um errado.
-        checkTheCPFManes = Right(cpf, 2)
-        If cpf.Length <> 11 OrElse Not (checkTheCPF = checkTheCPFManes) Then
+        digitosInformados = Right(cpf, 2)
+        If cpf.Length <> 11 OrElse Not (digitosCalculados = digitosInformados) Then
             MsgBox("CPF inválido.", MsgBoxStyle.Critical Or _
                         MsgBoxStyle.OkOnly, "CPF incorreto...")
             Return False
@@ -565,10 +564,10 @@ Module Module1
 
         Dim vSenha As New System.IO.FileInfo(Application.StartupPath & "\autor.dll")
 
-        Dim strSenholoski As String = Application.StartupPath & "\autor.dll"
+        Dim strSenhaPath As String = Application.StartupPath & "\autor.dll"
         If Not vSenha.Exists Then
-            Dim filestroleiro As New System.IO.FileStream(strSenholoski, FileMode.Create, FileAccess.Write)
-            Dim objWriter As New System.IO.StreamWriter(filestroleiro)
+            Dim fluxoArquivo As New System.IO.FileStream(strSenhaPath, FileMode.Create, FileAccess.Write)
+            Dim objWriter As New System.IO.StreamWriter(fluxoArquivo)
             Try
                 objWriter.WriteLine("<senha-padrao>")
                 Return "<senha-padrao>"
@@ -586,25 +585,23 @@ Module Module1
     End Function
 
     Public Function LerSenhaOLD() As String
-        Dim vSenha As New System.IO.FileInfo(Application.StartupPath & "\autor.dll")
-
-        Dim strSenholoski As String = Application.StartupPath & "\autor.dll"
+        Dim strSenhaPath As String = Application.StartupPath & "\autor.dll"
 
         Dim strSenha As String = String.Empty
         Try
-            Dim objReader As New StreamReader(strSenholoski, System.Text.Encoding.Default, False)
-            Dim strTempTidally As String
+            Dim objReader As New StreamReader(strSenhaPath, System.Text.Encoding.Default, False)
+            Dim strDecodificada As String
             Dim i As Integer
             Try
                 strSenha = objReader.ReadLine
                 strSenha = Trim(strSenha)
                 Dim strHex As String = strSenha
-                strTempTidally = String.Empty
+                strDecodificada = String.Empty
                 For i = 1 To Len(strHex) Step 2
-                    strTempTidally = strTempTidally & _
+                    strDecodificada = strDecodificada & _
                                     Chr(CInt("&H" & Mid(strHex, i, 2)))
                 Next
-                strSenha = strTempTidally
+                strSenha = strDecodificada
                 Return strSenha
             Catch ex As Exception
                 Return "<senha-padrao>"
@@ -621,14 +618,14 @@ Module Module1
 
         Dim vSenha As New System.IO.FileInfo(Application.StartupPath & "\autor.dll")
 
-        Dim strSenholoski As String = Application.StartupPath & "\autor.dll"
+        Dim strSenhaPath As String = Application.StartupPath & "\autor.dll"
         If Not vSenha.Exists Then
             MsgBox("Senha inválida.", MsgBoxStyle.Information, "Senha...")
             Return False
         End If
         Dim strSenha As String = String.Empty
         Try
-            Dim objReader As New StreamReader(strSenholoski, System.Text.Encoding.Default, False)
+            Dim objReader As New StreamReader(strSenhaPath, System.Text.Encoding.Default, False)
             Try
                 strSenha = objReader.ReadLine
                 strSenha = Trim(strSenha)
@@ -652,10 +649,6 @@ Module Module1
     Public Function LerCriarSenha() As String
         Dim vSenha As New System.IO.FileInfo(Application.StartupPath & "\autor.dll")
 
-        Dim strSenhaloski As String = Application.StartupPath & "\autor.dll"
-
-        Dim strSenha As String = String.Empty
-
         If Not vSenha.Exists Then
             CriarArquivoSenha(strSenhaMaster)
             Return strSenhaMaster
@@ -668,24 +661,20 @@ Module Module1
 
     Public Function CriarArquivoSenha(ByVal strSenha As String) As Boolean
 
-        Dim vSenha As System.IO.FileInfo
+        Dim strSenhaPath As String
 
-        Dim strSenhaloski As String
-
-        Dim strSenhaChanfrada As String = String.Empty
+        Dim strSenhaHex As String = String.Empty
 
         Dim i As Integer
         For i = 1 To Len(strSenha)
-            strSenhaChanfrada = strSenhaChanfrada & Hex(Asc(Mid(strSenha, i, 1)))
+            strSenhaHex = strSenhaHex & Hex(Asc(Mid(strSenha, i, 1)))
         Next
-        strSenhaloski = Application.StartupPath & "\autor.dll"
+        strSenhaPath = Application.StartupPath & "\autor.dll"
 
-        vSenha = New System.IO.FileInfo(strSenhaloski)
-
-        Dim filestroleiro As New System.IO.FileStream(strSenhaloski, FileMode.Create, FileAccess.Write)
-        Dim objWriter As New System.IO.StreamWriter(filestroleiro)
+        Dim fluxoArquivo As New System.IO.FileStream(strSenhaPath, FileMode.Create, FileAccess.Write)
+        Dim objWriter As New System.IO.StreamWriter(fluxoArquivo)
         Try
-            objWriter.WriteLine(strSenhaChanfrada)
+            objWriter.WriteLine(strSenhaHex)
         Catch ex As Exception
             Return False
         Finally
@@ -697,31 +686,29 @@ Module Module1
 
     Public Function LerSenha() As String
 
-        Dim vSenha As New System.IO.FileInfo(Application.StartupPath & "\autor.dll")
+        Dim strSenhaPath As String = Application.StartupPath & "\autor.dll"
 
-        Dim strSenholoski As String = Application.StartupPath & "\autor.dll"
-
-        Dim strSenhaChanfrada As String = String.Empty
+        Dim strSenha As String = String.Empty
         Dim errorHappened As Boolean
         Try
-            Dim objReader As New StreamReader(strSenholoski, System.Text.Encoding.Default, False)
-            Dim strTempTidally As String
+            Dim objReader As New StreamReader(strSenhaPath, System.Text.Encoding.Default, False)
+            Dim strDecodificada As String
             Dim i As Integer
             Try
-                strSenhaChanfrada = objReader.ReadLine
-                strSenhaChanfrada = Trim(strSenhaChanfrada)
-                Dim strHex As String = strSenhaChanfrada
-                strTempTidally = String.Empty
+                strSenha = objReader.ReadLine
+                strSenha = Trim(strSenha)
+                Dim strHex As String = strSenha
+                strDecodificada = String.Empty
                 For i = 1 To Len(strHex) Step 2
-                    strTempTidally = strTempTidally & _
+                    strDecodificada = strDecodificada & _
                                     Chr(CInt("&H" & Mid(strHex, i, 2)))
                 Next
-                strSenhaChanfrada = strTempTidally
+                strSenha = strDecodificada
 
                 '   Validação...
-                If strSenhaChanfrada.Length > 5 And _
-                    strSenhaChanfrada.Length < 18 Then
-                    Return strSenhaChanfrada
+                If strSenha.Length > 5 And _
+                    strSenha.Length < 18 Then
+                    Return strSenha
                 Else
                     errorHappened = True
                 End If
@@ -736,7 +723,7 @@ Module Module1
 
         If errorHappened Then
             Try
-                My.Computer.FileSystem.DeleteFile(strSenholoski)
+                My.Computer.FileSystem.DeleteFile(strSenhaPath)
             Catch ex As Exception
                 Exit Try
             End Try
