@@ -33,8 +33,6 @@ Public Class frmCalcularJuros
     End Sub
 
     Private Sub calendario_DateChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DateRangeEventArgs) Handles calendario.DateChanged
-        Dim dia As Date = e.End
-
         If diaInicial = True Then
             txtDiaI.Text = Format(e.End, "dd/MM/yyyy")
 
@@ -210,7 +208,7 @@ Public Class frmCalcularJuros
         txtDiaI.Focus()
     End Sub
 
-    Private Sub txtValori_click(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtValorI.Click
+    Private Sub txtValorI_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtValorI.Click
         CType(sender, TextBox).SelectionStart = CType(sender, TextBox).Text.Length + 1
     End Sub
 
@@ -234,14 +232,13 @@ Public Class frmCalcularJuros
                     nonNumberEntered = True
                 End If
 
-            ' 48 to 57 are the top-row digit keys and 96 to 105 the keypad digits. Typing over a
-            ' full selection starts a new number.
-            Case 48 To 57
+            ' Typing over a full selection starts a new number.
+            Case Keys.D0 To Keys.D9
                 If CType(sender, TextBox).SelectionLength = CType(sender, TextBox).TextLength Then
                     CType(sender, TextBox).Text = ""
                 End If
 
-            Case 96 To 105
+            Case Keys.NumPad0 To Keys.NumPad9
                 If CType(sender, TextBox).SelectionLength = CType(sender, TextBox).TextLength Then
                     CType(sender, TextBox).Text = ""
                 End If
@@ -263,25 +260,25 @@ Public Class frmCalcularJuros
         Else
             Select Case e.KeyChar
                 Case Chr(Keys.Back)
-                    Dim Stringi As String
-                    Dim Dinheiro As String
-                    Dim t As Long
-                    Dim Parada As Double
+                    Dim valorAtual As String
+                    Dim strDigitos As String
+                    Dim intValor As Long
+                    Dim resultado As Double
 
-                    Stringi = Trim(CType(sender, TextBox).Text)
-                    Dinheiro = RetiraFormatacao(Stringi)
+                    valorAtual = Trim(CType(sender, TextBox).Text)
+                    strDigitos = RetiraFormatacao(valorAtual)
 
-                    ' Apaga o último dígito de Dinheiro
-                    Stringi = Dinheiro.Remove(Dinheiro.Length - 1, 1)
+                    ' Apaga o último dígito de strDigitos
+                    valorAtual = strDigitos.Remove(strDigitos.Length - 1, 1)
 
-                    ' Converte Stringi em Long
-                    t = Long.Parse(Stringi)
+                    ' Converte valorAtual em Long
+                    intValor = Long.Parse(valorAtual)
 
                     ' The digits are cents, so dropping the last one and dividing by 100 shifts
                     ' the value one place right. Example: 1.234,56 becomes 123,45.
-                    Parada = t / 100
+                    resultado = intValor / 100
 
-                    CType(sender, TextBox).Text = Format(Parada, "###,###,##0.00")
+                    CType(sender, TextBox).Text = Format(resultado, "###,###,##0.00")
 
                     ' Length + 1 keeps the caret at the end after reformatting.
                     CType(sender, TextBox).SelectionStart = CType(sender, TextBox).Text.Length + 1
@@ -294,20 +291,20 @@ Public Class frmCalcularJuros
                     e.Handled = True
 
                 Case "0" To "9"
-                    Dim Carac As Char
-                    Dim Dinheiro, Stringi As String
-                    Dim b As Double
+                    Dim digito As Char
+                    Dim valorAtual, novoValor As String
+                    Dim resultado As Double
 
-                    Carac = e.KeyChar
+                    digito = e.KeyChar
 
-                    Dinheiro = Trim(CType(sender, TextBox).Text)
+                    valorAtual = Trim(CType(sender, TextBox).Text)
 
-                    Stringi = InsereDigito(Carac, Dinheiro)
+                    novoValor = InsereDigito(digito, valorAtual)
 
                     Try
                         ' A failed conversion (overflow or a non-digit) swallows the keystroke and
                         ' leaves the text unchanged.
-                        b = Convert.ToInt64(Stringi) / 100
+                        resultado = Convert.ToInt64(novoValor) / 100
 
                     Catch ex As Exception
                         e.Handled = True
@@ -315,7 +312,7 @@ Public Class frmCalcularJuros
                         Exit Sub
                     End Try
 
-                    CType(sender, TextBox).Text = Format(b, "###,###,##0.00")
+                    CType(sender, TextBox).Text = Format(resultado, "###,###,##0.00")
 
                     CType(sender, TextBox).SelectionStart = CType(sender, TextBox).Text.Length + 1
 

@@ -1,10 +1,6 @@
 Imports System.Data.OleDb
 
 Public Class frmItem
-    Private NotClickGridlocal As Boolean
-    Private novoLocal As Boolean
-    Private intIdLocal As Int64
-    Private excluirNucleo As Boolean
     Private nonNumberEntered As Boolean
     Private tabClicada As Boolean
 
@@ -86,12 +82,12 @@ Public Class frmItem
 
         Dim strItem As String = Convert.ToString(dGridViewItem.Rows(iSelectedIndex).Cells("IdItem").Value)
         intIdItem = Convert.ToInt64(strItem)
-        Dim ui As MsgBoxStyle, produtoresp As MsgBoxResult
-        ui = MsgBoxStyle.OkCancel Or MsgBoxStyle.Information
-        produtoresp = MsgBox("O item selecionado será excluído." & vbNewLine & "Confirma a exclusão?", ui, _
+        Dim estilo As MsgBoxStyle, resposta As MsgBoxResult
+        estilo = MsgBoxStyle.OkCancel Or MsgBoxStyle.Information
+        resposta = MsgBox("O item selecionado será excluído." & vbNewLine & "Confirma a exclusão?", estilo, _
                             "Confirmar exclusão de item...")
         ' Only Cancel stops here, and OK goes on to the delete.
-        If produtoresp = vbCancel Then
+        If resposta = vbCancel Then
             Exit Sub
         End If
         Dim cmd As OleDbCommand
@@ -267,11 +263,11 @@ Public Class frmItem
         Else
             Select Case e.KeyChar
                 Case ChrW(Keys.Back) 'BACKSPACE
-                    Dim tmpstr As String = Trim(CType(sender, TextBox).Text)
-                    Dim strIngles As String = RetiraFormatacao(tmpstr)
+                    Dim valorAtual As String = Trim(CType(sender, TextBox).Text)
+                    Dim strDigitos As String = RetiraFormatacao(valorAtual)
                     ' The digits are read as cents with the last one dropped, so digits 123456
                     ' become 12345 and show as 123,45 with a comma decimal separator.
-                    Dim strCent As String = strIngles.Remove(strIngles.Length - 1, 1)
+                    Dim strCent As String = strDigitos.Remove(strDigitos.Length - 1, 1)
                     Dim iValor As Long = Long.Parse(strCent)
                     Dim valor As Double = iValor / 100
 
@@ -292,11 +288,11 @@ Public Class frmItem
                     End If
                     Exit Sub
                 Case "0"c To "9"c
-                    Dim chKP As Char = e.KeyChar
+                    Dim digito As Char = e.KeyChar
 
-                    Dim tmpstr As String = Trim(CType(sender, TextBox).Text)
+                    Dim valorAtual As String = Trim(CType(sender, TextBox).Text)
 
-                    Dim strCent As String = InsereDigito(chKP, tmpstr)
+                    Dim strCent As String = InsereDigito(digito, valorAtual)
 
                     Dim valor As Double
 
@@ -451,8 +447,8 @@ Public Class frmItem
 
         Dim intIdMovimento As Int64
         If iSelectedIndex >= 0 Then
-            Dim NumAula As String = Convert.ToString(frmMain.dGridViewMovimento.Rows(iSelectedIndex).Cells(0).Value)
-            intIdMovimento = Convert.ToInt64(NumAula)
+            Dim strIdMovimento As String = Convert.ToString(frmMain.dGridViewMovimento.Rows(iSelectedIndex).Cells(0).Value)
+            intIdMovimento = Convert.ToInt64(strIdMovimento)
         Else
             intIdMovimento = -1
         End If

@@ -40,7 +40,7 @@ Public Class frmPesquisar
         Dim oCmd As OleDbCommand = New OleDbCommand(cSQL, myConexao)
         ' OleDb binds parameters by position, not by name, so this single value fills the
         ' parameter used in the WHERE clause.
-        oCmd.Parameters.Add("parCodCliente", OleDbType.Double).Value = Valor
+        oCmd.Parameters.Add("parValor", OleDbType.Double).Value = Valor
 
         Try
             myConexao.Open()
@@ -221,7 +221,7 @@ Public Class frmPesquisar
         End Select
     End Sub
 
-    Private Sub txtDinheiropesquisar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDinheiroPesquisar.Click
+    Private Sub txtDinheiroPesquisar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDinheiroPesquisar.Click
         ' A start past the end places the caret at the end, where new digits are entered.
         CType(sender, TextBox).SelectionStart = CType(sender, TextBox).Text.Length + 1
     End Sub
@@ -232,7 +232,7 @@ Public Class frmPesquisar
         pnlCalendario.Visible = False
     End Sub
 
-    Private Sub txtDinheiropesquisar_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtDinheiroPesquisar.KeyDown
+    Private Sub txtDinheiroPesquisar_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtDinheiroPesquisar.KeyDown
         nonNumberEntered = False
         ' Determine whether the keystroke is a number from the top of the keyboard.
         Select Case e.KeyCode
@@ -274,15 +274,15 @@ Public Class frmPesquisar
 
         Select Case e.KeyChar
             Case ChrW(Keys.Back)
-                Dim strQuant As String = Trim(CType(sender, TextBox).Text)
-                Dim strAux2 As String = RetiraFormatacao(strQuant)
+                Dim valorAtual As String = Trim(CType(sender, TextBox).Text)
+                Dim strDigitos As String = RetiraFormatacao(valorAtual)
 
                 ' Drops the last character of the RetiraFormatacao result and reads the rest as
                 ' cents; if that yields "1234", the box shows 12,34 after the 1234 part loses its
                 ' 4, giving 1,23.
-                Dim lote As String = strAux2.Remove(strAux2.Length - 1, 1)
-                Dim valor As Int64 = Int64.Parse(lote)
-                Dim resultado As Double = valor / 100
+                Dim novoValor As String = strDigitos.Remove(strDigitos.Length - 1, 1)
+                Dim intValor As Int64 = Int64.Parse(novoValor)
+                Dim resultado As Double = intValor / 100
 
                 CType(sender, TextBox).Text = Format(resultado, "###,###,##0.00")
                 CType(sender, TextBox).SelectionStart = CType(sender, TextBox).Text.Length + 1
@@ -324,7 +324,6 @@ Public Class frmPesquisar
     End Sub
 
     Private Sub calendario_DateChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DateRangeEventArgs) Handles calendario.DateChanged
-        Dim data As Date = e.End
         ' Only the end of the range is used, which is the picked day when one day is selected.
         txtDiaPesquisar.Text = Format(e.End, "dd/MM/yyyy")
         txtDiaPesquisar.SelectAll()
