@@ -63,10 +63,10 @@ Public Class frmAcesso
                     Return
                 End If
 
-                strSite = System.Convert.ToString(arrTxt(0))
-                strCodigoId = System.Convert.ToString(arrTxt(1))
-                strSenha = System.Convert.ToString(arrTxt(2))
-                strLogin = System.Convert.ToString(arrTxt(3))
+                strSite = arrTxt(0)
+                strCodigoId = arrTxt(1)
+                strSenha = arrTxt(2)
+                strLogin = arrTxt(3)
 
 
                 txtSite.Text = strSite
@@ -87,7 +87,7 @@ Public Class frmAcesso
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
 
-        Dim strCodigoId As Short
+        Dim intCodigoId As Short
         Dim strSenha As String
         Dim strLogin As String
         Dim strSite As String
@@ -102,8 +102,8 @@ Public Class frmAcesso
 
 
         Try
-            strCodigoId = Short.Parse(Trim(txtCodigo.Text))
-            If (strCodigoId > 0) And (strCodigoId < 1000) Then
+            intCodigoId = Short.Parse(Trim(txtCodigo.Text))
+            If (intCodigoId > 0) And (intCodigoId < 1000) Then
                 ' Está ok
             Else
                 MsgBox("Código identificador deve estar entre 1 e 999" & vbCrLf & "O provedor dos dados deve fornecer o código.", _
@@ -158,7 +158,7 @@ Public Class frmAcesso
             strSite = "http://www.provedor.example/fiado"
         End If
 
-        strPassaCod = strSite & "," & CStr(strCodigoId) & "," & strSenha & "," & strLogin
+        strPassaCod = strSite & "," & CStr(intCodigoId) & "," & strSenha & "," & strLogin
 
         strTexto = CodificarStringHex(strPassaCod)
 

@@ -42,10 +42,10 @@ Partial Public Class frmMain
         Dim arrAcesso() As String = New String() {}
         Dim sr As New StreamReader(arqDll, System.Text.Encoding.Default, False)
         Try
-            Dim txtLinha As String = Trim(sr.ReadLine())
+            Dim strLinha As String = Trim(sr.ReadLine())
             Dim strAcesso As String = String.Empty
-            For pi As Integer = 1 To Len(txtLinha) Step 2
-                strAcesso = strAcesso & Chr(CInt("&H" & Mid$(txtLinha, pi, 2)))
+            For pi As Integer = 1 To Len(strLinha) Step 2
+                strAcesso = strAcesso & Chr(CInt("&H" & Mid$(strLinha, pi, 2)))
             Next
             arrAcesso = strAcesso.Split(",")
         Catch ex As Exception

@@ -28,19 +28,19 @@ Public Class frmUsuario
 
         Try
             myConexao.Open()
-            Dim srs As String = String.Empty
+            Dim sSQL As String = String.Empty
             ' When the check fails, only the first 20 customers by name are offered.
             Dim chk As Boolean = ValidaKeyME()
             If chk Then
-                srs = "SELECT CodCliente,NomeCliente FROM Cliente ORDER BY NomeCliente"
+                sSQL = "SELECT CodCliente,NomeCliente FROM Cliente ORDER BY NomeCliente"
             Else
-                srs = "SELECT TOP 20 CodCliente,NomeCliente FROM Cliente ORDER BY NomeCliente"
+                sSQL = "SELECT TOP 20 CodCliente,NomeCliente FROM Cliente ORDER BY NomeCliente"
             End If
-            Dim comand As New System.Data.OleDb.OleDbCommand(srs, myConexao)
-            objAdaptador.SelectCommand = comand
+            Dim command As New System.Data.OleDb.OleDbCommand(sSQL, myConexao)
+            objAdaptador.SelectCommand = command
             objAdaptador.Fill(dSetUsuario, "CodNome")
-        Catch excer As Exception
-            MsgBox("Banco de dados com problemas." & vbCrLf & excer.Message, MsgBoxStyle.Critical, "ERRO ao acessar banco de dados")
+        Catch ex As Exception
+            MsgBox("Banco de dados com problemas." & vbCrLf & ex.Message, MsgBoxStyle.Critical, "ERRO ao acessar banco de dados")
             Exit Sub
         Finally
             ' Runs on the Exit Sub path too, so the connection is closed whether or not Fill
@@ -65,7 +65,7 @@ Public Class frmUsuario
         '-----------------------------------------------------------
         Me.PrevisaoPagamentoLocal(intCodUsuario)
         '----------------------------------------------
-        Dim txtCodUsuario As String
+        Dim strCodUsuario As String
         '-------------------------------------------------
         '      MOSTRA O SITE A SER ACESSADO
         '-------------------------------------------------------
@@ -79,43 +79,43 @@ Public Class frmUsuario
             Exit Sub
         End If
         Dim Site As String = String.Empty
-        Dim txtLinha As String = String.Empty
+        Dim strLinha As String = String.Empty
         Try
             ' ANSI code page, with no byte-order-mark detection.
             Dim sr As New System.IO.StreamReader(arqDll, System.Text.Encoding.Default, False)
             Try
                 ' Only the first line is used. On an empty file Trim returns "", the loop does
                 ' nothing, and the four-field check rejects it.
-                txtLinha = sr.ReadLine()
-                txtLinha = Trim(txtLinha)
-                Dim SegAux As String = String.Empty
+                strLinha = sr.ReadLine()
+                strLinha = Trim(strLinha)
+                Dim strAcesso As String = String.Empty
                 ' Each pair of hex digits becomes one character, e.g. "4142" gives "AB". An odd
                 ' trailing digit is read alone.
-                For pi As Integer = 1 To Len(txtLinha) Step 2
-                    SegAux = SegAux & Chr(CInt("&H" & Mid$(txtLinha, pi, 2)))
+                For pi As Integer = 1 To Len(strLinha) Step 2
+                    strAcesso = strAcesso & Chr(CInt("&H" & Mid$(strLinha, pi, 2)))
                 Next
                 ' A comma inside any field shifts the fields and fails the count check below.
-                Dim SegArr() As String = SegAux.Split(",")
+                Dim arrAcesso() As String = strAcesso.Split(",")
                 'quatro campos - site, codusuario, login, senha
-                If SegArr.Length <> 4 Then
+                If arrAcesso.Length <> 4 Then
                     MsgBox("Dados de acesso PARECEM mal formatados." & vbCrLf & "Redigite seus dados no menu Internet/Acesso.", MsgBoxStyle.Information, "Verificar dados...")
                     ' The Finally below still closes the reader on this Exit Sub.
                     Exit Sub
                 End If
                 ' The site is used as a plain prefix with no separator added. A non-numeric second
                 ' field throws into the empty Catch, leaving txtSite unchanged.
-                Site = Convert.ToString(SegArr(0))
+                Site = arrAcesso(0)
                 '------------------------------------------------
                 'numero do user, usado no servidor
-                Dim numuser As Integer = Convert.ToInt32(SegArr(1))
+                Dim numuser As Integer = Convert.ToInt32(arrAcesso(1))
                 ' "00#" pads to at least three digits but never truncates: 7 gives "007", 1234
                 ' gives "1234".
-                txtCodUsuario = Format(numuser, "00#")
+                strCodUsuario = Format(numuser, "00#")
                 'numero dos clientes 3 dígitos com zeros
                 Dim numcliente As String = Format(intCodUsuario, "00#")
                 ' The user and customer codes are joined with no separator, e.g. user 12 and
                 ' customer 5 give "user=012005".
-                Site = Site & "minhaconta.php?user=" & txtCodUsuario & numcliente
+                Site = Site & "minhaconta.php?user=" & strCodUsuario & numcliente
                 txtSite.Text = Site
             Catch ex As Exception
 
@@ -513,7 +513,6 @@ Public Class frmUsuario
             Case Else
         End Select
         '---------------------------------------------------------------
-        Dim xmlStr As String = strResultado
         Dim doc As New System.Xml.XmlDocument
         ' External DTDs and entities referenced by the response are not fetched.
         doc.XmlResolver = Nothing
@@ -525,7 +524,7 @@ Public Class frmUsuario
         'Mostra o conteudo do dataset no datagrid
         '-------------------------------------------------
         Try
-            doc.LoadXml(xmlStr)
+            doc.LoadXml(strResultado)
         Catch ex As Exception
             MsgBox("Resposta do site não reconhecida." & vbCrLf & strResultado, MsgBoxStyle.Information, "Site...")
             Exit Sub
