@@ -210,7 +210,6 @@ Partial Public Class frmMain
                 frmSerialAtual.lblAviso.Visible = True
             End If
             Call ConfigurarNovoCadastro()
-            Dim strAppPath = Application.StartupPath
             Cursor.Current = Cursors.WaitCursor
             sConnString = "Provider=Microsoft.ACE.OLEDB.12.0; Data Source="
             sConnString = sConnString & Application.StartupPath & "/fiado.accdb"  'nome banco de dados

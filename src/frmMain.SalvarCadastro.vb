@@ -90,7 +90,7 @@ Partial Public Class frmMain
             Exit Sub
         End If
 
-        Dim erroNaConversao As Boolean = False
+        Dim aniversarioVazio As Boolean = False
 
         '' Valida txtAniversário se não estiver em branco
         Dim boolResultado As Boolean
@@ -99,9 +99,9 @@ Partial Public Class frmMain
         txtAniversario.TextMaskFormat = MaskFormat.ExcludePromptAndLiterals
         If txtAniversario.Text = "" Then
             ' A blank birthday is allowed: it skips ValidaDia and is later saved as DBNull.
-            erroNaConversao = True
+            aniversarioVazio = True
         End If
-        If Not erroNaConversao Then
+        If Not aniversarioVazio Then
             boolResultado = ValidaDia(txtAniversario)
             If boolResultado Then
 
@@ -119,14 +119,14 @@ Partial Public Class frmMain
         txtAniversario.TextMaskFormat = MaskFormat.IncludePromptAndLiterals
 
         ' Grava um valor válido em txtCep se não estiver em branco
-        Dim boolConversaoCep As Boolean = False
+        Dim cepVazio As Boolean = False
         txtCep.TextMaskFormat = MaskFormat.ExcludePromptAndLiterals
         If txtCep.Text = "" Then
             txtCep.TextMaskFormat = MaskFormat.IncludePromptAndLiterals
-            boolConversaoCep = True
+            cepVazio = True
         End If
 
-        If Not boolConversaoCep Then
+        If Not cepVazio Then
             Dim I64 As Int64
             Try
                 I64 = Convert.ToInt64(txtCep.Text)
@@ -336,7 +336,7 @@ Partial Public Class frmMain
         Dim dblLimiteV As Double
         Dim sngJurosV As Single
         Dim dblCpfV As Double
-        Dim strCNPJ As String
+        Dim strDoc As String
 
         Dim strInsert2 As String = _
        "INSERT INTO Cliente2 (" & _
@@ -363,9 +363,9 @@ Partial Public Class frmMain
             cmmdInsert2.Parameters.Add("parJuros", OleDbType.Single).Value() = 0
         End Try
         'Verifica o tipo de documento selecionado
-        strCNPJ = String.Empty
+        strDoc = String.Empty
         txtCpf.TextMaskFormat = MaskFormat.ExcludePromptAndLiterals
-        strCNPJ = Trim(txtCpf.Text)
+        strDoc = Trim(txtCpf.Text)
         ' The mask is restored right after reading so the box keeps showing the formatted number.
         txtCpf.TextMaskFormat = MaskFormat.IncludePromptAndLiterals
 
@@ -375,7 +375,7 @@ Partial Public Class frmMain
             Try
                 ' The masked text without literals is stored as a Double, so leading zeros are
                 ' dropped: "012.345.678-90" is read as "01234567890" and stored as 1234567890.
-                dblCpfV = Double.Parse(strCNPJ)
+                dblCpfV = Double.Parse(strDoc)
                 cmmdInsert2.Parameters.Add("parCpf", OleDbType.Double).Value() = dblCpfV
             Catch ex As Exception
                 cmmdInsert2.Parameters.Add("parCpf", OleDbType.Double).Value() = DBNull.Value
@@ -386,7 +386,7 @@ Partial Public Class frmMain
         cmmdInsert2.Parameters.Add("parRg", OleDbType.VarChar, 20).Value() = Trim(txtRG.Text)
         If rdCnpj.Checked() = True Then
             Try
-                dblCpfV = Double.Parse(strCNPJ)
+                dblCpfV = Double.Parse(strDoc)
                 cmmdInsert2.Parameters.Add("parCnpj", OleDbType.Double).Value() = dblCpfV
             Catch ex As Exception
                 cmmdInsert2.Parameters.Add("parCnpj", OleDbType.Double).Value() = DBNull.Value

@@ -12,13 +12,11 @@ Public Class frmSenhaMaster
 
     Private Sub frmSenhaMaster_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim s As String
-        Dim x As Boolean
         '
         'Verificar se já foi criada uma senha inicial
         '-----------------------------------------------------------------
         s = LerSenha() 'este é o resultado da leitura atual do arquivo autor.dll
-        x = (s = strSenhaMaster)
-        If x Then
+        If s = strSenhaMaster Then
             Me.pnlSenha.Visible = False
             Me.pnlSenhaInicial.Visible = True
         Else
@@ -235,8 +233,8 @@ Public Class frmSenhaMaster
         Dim objFileStream As System.IO.FileStream
         Dim objStreamWriter As System.IO.StreamWriter
 
-        Dim appName = System.Windows.Forms.Application.StartupPath
-        fName = appName & "\autor.dll"
+        Dim appPath = System.Windows.Forms.Application.StartupPath
+        fName = appPath & "\autor.dll"
         objFileInfo = New FileInfo(fName)
         Try 'gravar a senha (já codificada antes da chamada desta rotina de gravação)
             objFileStream = New FileStream(fName, FileMode.Create, FileAccess.Write) 'criar o arquivo para gravar senha
@@ -273,8 +271,8 @@ Public Class frmSenhaMaster
         Dim sSenha As String 'para receber a senha lida no arquivo de autores
         Dim objFileInfo As System.IO.FileInfo
         Dim fName As String
-        Dim appName = System.Windows.Forms.Application.StartupPath
-        fName = appName & "\autor.dll"
+        Dim appPath = System.Windows.Forms.Application.StartupPath
+        fName = appPath & "\autor.dll"
         objFileInfo = New FileInfo(fName)
         If Not objFileInfo.Exists Then
             MsgBox("Senha inválida.", MsgBoxStyle.Information, "Senha...")
